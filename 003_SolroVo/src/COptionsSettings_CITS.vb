@@ -457,8 +457,8 @@ Public Class COptionsSettings_CITS_Import
     Private _blnImport_CurrentSessionMarkReadDataAsOld As Boolean = False
     Private _blnImport_CurrentSessionClearLogFile As Boolean = False
     ''' <summary>
-    ''' Neither this flag nor AskEveryTime has a session copy. Both are read and written
-    ''' directly.
+    ''' Neither this flag nor AskEveryTime has a session copy. Setting it sets AskEveryTime to its
+    ''' opposite, so the saved choice decides whether the import popup shows.
     ''' </summary>
     Private _blnImport_UseImportDefaults As Boolean = False
     ''' <summary>
@@ -526,6 +526,7 @@ Public Class COptionsSettings_CITS_Import
         End Get
         Set(ByVal Value As Boolean)
             _blnImport_UseImportDefaults = Value
+            _blnImport_AskEveryTime = Not Value
         End Set
     End Property
     Public Property Import_AskEveryTime() As Boolean

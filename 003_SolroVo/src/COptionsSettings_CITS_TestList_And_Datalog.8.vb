@@ -9,31 +9,6 @@ Imports CommonCE            'contains shared structures between the desktop and 
 
 Partial Public Class COptionsSettings_CITS_TestList_And_Datalog
 
-    ''' <summary>
-    ''' No list here is assigned a New ArrayList; each Init method starts by calling Clear on its
-    ''' list, so the list must already be assigned before that method runs or Clear throws a
-    ''' NullReferenceException.
-    ''' </summary>
-    Private _
-    _testList_AvailableFields_ArrayList_v1_40,                'used to create a default collection of CcitsDataFieldHeader
-    _dataLog_AvailableFields_ArrayList_v1_40 As ArrayList
-
-    ''' <summary>
-    ''' The v1_20 pair is filled only by Init_Test_AvailableFieldsCollection_v1_20 and
-    ''' Init_DataLog_AvailableFieldsCollection_v1_20.
-    ''' </summary>
-    Private _
-    _testList_AvailableFields_ArrayList_v1_20,                'used to create a default collection of CcitsDataFieldHeader
-    _dataLog_AvailableFields_ArrayList_v1_20 As ArrayList
-
-    ''' <summary>
-    ''' The v1_10 pair is filled only by Init_Test_AvailableFieldsCollection_v1_10 and
-    ''' Init_DataLog_AvailableFieldsCollection_v1_10.
-    ''' </summary>
-    Private _
-    _testList_AvailableFields_ArrayList_v1_10,                'used to create a default collection of CcitsDataFieldHeader
-    _dataLog_AvailableFields_ArrayList_v1_10 As ArrayList
-
     '=======================================================================
     Public Sub Init_Test_AvailableFieldsCollection_v1_40()
         'This routine creates an arraylist of availablefields that can be displayed in the drop down menu box

@@ -223,7 +223,7 @@ Partial Public Class frmMain
 	Private Sub TS_MenuItem_DebugLogFileShow_Click(sender As Object, e As EventArgs) Handles TS_MenuItem_DebugLogFileShow.Click
 
 		' Path to the debug log folder
-		Dim strLoggerPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\ExampleVendor\CITS GALROREN Pro\"
+		Dim strLoggerPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Examplesoft\CITS GALROREN Pro\"
 		' Passing a folder path makes the shell open it in Explorer; the folder sits under the
 		' per-user roaming AppData.
 		Diagnostics.Process.Start(strLoggerPath)
