@@ -26,7 +26,6 @@ Imports System.Runtime.InteropServices
 
 Namespace CITSDRGPro
 Partial Public Class CMainGALROREN
-  Inherits System.Windows.Forms.Form
 
   ' ====================
   ' === DECLARATIONS ===

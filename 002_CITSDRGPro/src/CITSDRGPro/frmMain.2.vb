@@ -9,6 +9,11 @@ Partial Public Class frmMain
 
 	Public Sub New()
 		MyBase.New()
+		Me._mainGALRORENRef = New CMainGALROREN()
+		Me._PR = New CPrinter_ReportEngine(Me._mainGALRORENRef)
+		Me.CPSec = New CPSecSecurity()
+		Me._myResources = System.Reflection.Assembly.Load("LocalizationResource")
+		Me._locStringResource = New System.Resources.ResourceManager("LocalizationResource.ResStrings", Me._myResources)
 		Me.InitializeComponent()
 
 		Me._strApplicationName = Me._strProTitle

@@ -316,7 +316,7 @@ Partial Public Class frmMain
 
         Dim dlgResultsOptions As DialogResult
 
-        Dim SummaryOptions As New frmCITS_SummaryOptions(_mainGALRORENRef)
+        Dim SummaryOptions As New frmBRIVIMEX_SummaryOptions(_mainGALRORENRef)
         'Set start position to the centre of the main application form
         SummaryOptions.StartPosition = FormStartPosition.CenterParent
         dlgResultsOptions = SummaryOptions.ShowDialog()
@@ -668,7 +668,7 @@ Partial Public Class frmMain
 
     Private Sub TSMenuItem_Help_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuItem_Help_About.Click
 
-        Dim fAbout As New frmAbout(_strApplicationName, CPSec)
+        Dim fAbout As New frmAbout()
         fAbout.StartPosition = FormStartPosition.CenterScreen
         fAbout.ShowDialog()
 

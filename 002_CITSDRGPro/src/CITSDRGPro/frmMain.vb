@@ -147,8 +147,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' These references are not WithEvents, so no Handles clause can bind to events they raise.
-    ''' Each stays Nothing until assigned, and any member access before then throws
-    ''' NullReferenceException.
+    ''' The constructor creates each before its first use.
     ''' </summary>
     Private _mainGALRORENRef As CMainGALROREN
     Private _PR As CPrinter_ReportEngine        'Printer class

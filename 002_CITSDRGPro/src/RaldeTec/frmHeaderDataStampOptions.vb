@@ -4,9 +4,9 @@ Public Class frmHeaderDataStampOptions
     ''' <summary>
     ''' Holds the caller's settings; every control writes into it and the preview reads from it.
     ''' </summary>
-    Private _headerDataStampSettingsRef As SolroVo.COptionsSettings_BRIVIMEX_HeaderDataStamp
+    Private _headerDataStampSettingsRef As SolroVo.COptionsSettings_CITS_HeaderDataStamp
 
-    Public Sub New(ByRef pHeaderDataStampSettings As SolroVo.COptionsSettings_BRIVIMEX_HeaderDataStamp)
+    Public Sub New(ByRef pHeaderDataStampSettings As SolroVo.COptionsSettings_CITS_HeaderDataStamp)
 
         ' This call is required by the designer.
         Me.InitializeComponent()

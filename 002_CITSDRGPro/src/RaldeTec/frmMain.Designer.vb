@@ -1,4 +1,4 @@
-Namespace RaldeTec
+Namespace CITSDRGPro
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 

@@ -15,7 +15,7 @@ Imports System.Reflection
 <Assembly: System.Reflection.AssemblyCompanyAttribute("CommonCE"),  _
  Assembly: System.Reflection.AssemblyConfigurationAttribute("Debug"),  _
  Assembly: System.Reflection.AssemblyFileVersionAttribute("1.0.0.0"),  _
- Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+727f58ad23086de73c9f7c48154d78637f0488bd"),  _
+ Assembly: System.Reflection.AssemblyInformationalVersionAttribute("1.0.0+7ae8e843d71e5dce1e26721fdd0c2675e714e0ab"),  _
  Assembly: System.Reflection.AssemblyProductAttribute("CommonCE"),  _
  Assembly: System.Reflection.AssemblyTitleAttribute("CommonCE"),  _
  Assembly: System.Reflection.AssemblyVersionAttribute("1.0.0.0")> 
