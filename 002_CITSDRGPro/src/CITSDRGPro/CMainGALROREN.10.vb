@@ -321,13 +321,13 @@ Partial Public Class CMainGALROREN
                 ' A row counts only if its stored overall result equals the localized RESULT_PASS
                 ' or RESULT_FAIL text exactly. A filter value other than the three handled here
                 ' includes no rows.
-                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL Then
+                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL_RESULTS Then
                     blnInclude = True
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_PASS") Then
                         blnInclude = True
                     End If
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_FAIL") Then
                         blnInclude = True
                     End If
@@ -417,13 +417,13 @@ Partial Public Class CMainGALROREN
             UDTTestInfotemp = CType(TestInfoArrlst.Item(intCTR), UDTTestInfo)
             For intRowCTR = intFirstDataRowIndex To intLastDataRowIndex
                 blnInclude = False
-                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL Then
+                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL_RESULTS Then
                     blnInclude = True
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_PASS") Then
                         blnInclude = True
                     End If
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_FAIL") Then
                         blnInclude = True
                     End If
@@ -493,13 +493,13 @@ Partial Public Class CMainGALROREN
             UDTTestInfotemp = CType(TestInfoArrlst.Item(intCTR), UDTTestInfo)
             For intRowCTR = intFirstDataRowIndex To intLastDataRowIndex
                 blnInclude = False
-                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL Then
+                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL_RESULTS Then
                     blnInclude = True
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_PASS") Then
                         blnInclude = True
                     End If
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_FAIL") Then
                         blnInclude = True
                     End If
@@ -567,13 +567,13 @@ Partial Public Class CMainGALROREN
             UDTTestInfotemp = CType(TestInfoArrlst.Item(intCTR), UDTTestInfo)
             For intRowCTR = intFirstDataRowIndex To intLastDataRowIndex
                 blnInclude = False
-                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL Then
+                If ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_ALL_RESULTS Then
                     blnInclude = True
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_PASS") Then
                         blnInclude = True
                     End If
-                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED Then
+                ElseIf ResultsOptionsSettings.ResultsFilter = eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
                     If ResultsArrlst.Item(intRowCTR - intFirstDataRowIndex).ToString = Me._locStringResource.GetString("RESULT_FAIL") Then
                         blnInclude = True
                     End If

@@ -15,7 +15,6 @@ Partial Public Class CMainGALROREN
 
     ''' <summary> Loads and processes the data from a V1.80 file...can take a long time </summary>
     Private Sub Process_CITS_FieldValues_V1_80(ByRef CITS_LogDataRowObj As CCITS_DataLog_FieldValuesRow, ByRef SplitArray() As String)
-        Dim DataLog_FieldHeaderObj As CCITS_DataLog_FieldHeaderRow
         Dim Index As Integer
         Dim DataLogFieldCount As Integer
         Dim i As Integer
@@ -181,7 +180,6 @@ Partial Public Class CMainGALROREN
     ''' elements. A V1.80 record passed here fails at position 53 after the first 53 fields are set.
     ''' </summary>
     Private Sub Process_CITS_FieldValues_V1_90__V1_91(ByRef CITS_LogDataRowObj As CCITS_DataLog_FieldValuesRow, ByRef SplitArray() As String)
-        Dim DataLog_FieldHeaderObj As CCITS_DataLog_FieldHeaderRow
         Dim Index As Integer
         Dim DataLogFieldCount As Integer
         Dim i As Integer

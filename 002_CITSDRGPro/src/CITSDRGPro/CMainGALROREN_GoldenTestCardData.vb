@@ -56,13 +56,13 @@ Partial Public Class CMainGALROREN
 
         'check if need to skip/include value based on Results-Filter option
         includeValueFromDatatable = False
-        If ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.ALL_RESULTS Then
+        If ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS Then
           includeValueFromDatatable = True
-        ElseIf ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.PASS_ONLY Then
+        ElseIf ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
           If ResultsArrlst(i - intFirstDataRowIndex).ToString() = _locStringResource.GetString("RESULT_PASS") Then
             includeValueFromDatatable = True
           End If
-        ElseIf ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.FAIL_ONLY Then
+        ElseIf ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
           If ResultsArrlst(i - intFirstDataRowIndex).ToString() = _locStringResource.GetString("RESULT_FAIL") Then
             includeValueFromDatatable = True
           End If

@@ -892,10 +892,10 @@ Public Class CPrinter_ReportEngine
             strBoardsLoggedContent = ": " & arrSummaryData(0).ToString
 
             Select Case _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter
-                Case MEnums.eRESULTS_FILTER.ProcessPassesOnly
+                Case MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS
                     strBoardsLoggedContent = ": " & CInt(arrSummaryData(0).ToString) - CInt(arrSummaryData(2).ToString)
                     strBoardsFailedContent = ": 0"
-                Case MEnums.eRESULTS_FILTER.ProcessFailsOnly
+                Case MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS
                     strBoardsLoggedContent = ": " & CInt(arrSummaryData(0).ToString) - CInt(arrSummaryData(1).ToString)
                     strBoardsPassedContent = ": 0"
             End Select
@@ -1830,19 +1830,19 @@ Public Class CPrinter_ReportEngine
             blnPrintCurrentRow = False
             'Whether the row is printed depends on the board being a failed board and on the filter
             If arlFailedBoards.Contains(strBoardSerial) = False Then
-                If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessAll Then
+                If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS Then
                     blnPrintCurrentRow = True
-                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessPassesOnly Then
+                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
                     blnPrintCurrentRow = True
-                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessFailsOnly Then
+                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
                     blnPrintCurrentRow = False    'Don't print passed boards if filter is set to fail only
                 End If
             Else    'Failed boards list contains this board
-                If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessAll Then
+                If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS Then
                     blnPrintCurrentRow = True
-                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessPassesOnly Then
+                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
                     blnPrintCurrentRow = False    'Don't print failed boards if filter is set to pass only
-                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessFailsOnly Then
+                ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
                     blnPrintCurrentRow = True
                 End If
             End If
@@ -2184,14 +2184,14 @@ Public Class CPrinter_ReportEngine
         '  First find out if any color indications should be printed
         '   Then determine if this row of data will be printed at all
         Dim blnDataRowIsExcempted As Boolean = False
-        If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessAll Then
+        If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS Then
             blnDataRowIsExcempted = True
-        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessPassesOnly Then
+        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
             'Only show data when variable strOverallResult = "Pass"
             If pstrOverallResult = _locStringResource.GetString("RESULT_PASS") Then
                 blnDataRowIsExcempted = True
             End If
-        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.ProcessFailsOnly Then
+        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
             'Only show data when variable strOverallResult = "Fail"
             If pstrOverallResult = _locStringResource.GetString("RESULT_FAIL") Then
                 blnDataRowIsExcempted = True

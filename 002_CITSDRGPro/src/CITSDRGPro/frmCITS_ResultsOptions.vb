@@ -28,13 +28,13 @@ Public Class frmCITS_ResultsOptions
 
         ' If the stored filter is none of these three, no option is checked, since the designer
         ' checks none.
-        If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.All Then
+        If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS Then
             RadioButton_ShowAllData.Checked = True
 
-        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.AcceptedsOnly Then
+        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
             RadioButton_ShowPassResultsOnly.Checked = True
 
-        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.Failed Then
+        ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
             RadioButton_ShowFailResultsOnly.Checked = True
         End If
 
@@ -47,13 +47,13 @@ Public Class frmCITS_ResultsOptions
 
         ' With no option checked, ResultsFilter keeps its previous value.
         If RadioButton_ShowAllData.Checked Then
-            _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.All
+            _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS
 
         ElseIf RadioButton_ShowPassResultsOnly.Checked Then
-            _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.AcceptedsOnly
+            _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS
 
         ElseIf RadioButton_ShowFailResultsOnly.Checked Then
-            _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.Failed
+            _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS
 
         End If
 

@@ -28,7 +28,7 @@ Public Class frmDataMismatchMessage
     Private Sub btnOpenFileLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenFileLocation.Click
         ' Adding a trailing separator before GetDirectoryName returns the folder itself without a
         ' trailing separator. For example, "logs" becomes "logs\", which comes back as "logs".
-        Dim directory As String = CStringAndBitmapTools.GetFilePath_No_Filename(_strLogFilePath)
+        Dim directory As String = CommonCE.CStringAndBitmapTools.GetFilePath_No_Filename(_strLogFilePath)
         Dim startInfo As ProcessStartInfo = New ProcessStartInfo("explorer")
         Dim args As String = System.IO.Path.GetDirectoryName(directory & "\")
         ' The quotes keep a folder path that contains spaces as one argument to explorer.

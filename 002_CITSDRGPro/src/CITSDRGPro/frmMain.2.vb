@@ -603,11 +603,11 @@ Partial Public Class frmMain
 	Private Sub UpdateResultsFilterMode_StatusBar()
 		' Any other filter value leaves the label text as it was.
 		Select Case Me._mainGALRORENRef.ResultsOptionsSettings.ResultsFilter
-			Case MEnums.eRESULTS_FILTER.e_VIEW_ALL
+			Case MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS
 				Me.ToolStripStatusLabel_ResultsFilterMode.Text = _locStringResource.GetString("RESULTS_FILTER") & " : " & _locStringResource.GetString("VIEW_ALL_DATA")
-			Case MEnums.eRESULTS_FILTER.e_VIEW_PASS_ONLY
+			Case MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS
 				Me.ToolStripStatusLabel_ResultsFilterMode.Text = _locStringResource.GetString("RESULTS_FILTER") & " : " & _locStringResource.GetString("VIEW_PASS_ONLY")
-			Case MEnums.eRESULTS_FILTER.e_VIEW_FAIL_ONLY
+			Case MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS
 				Me.ToolStripStatusLabel_ResultsFilterMode.Text = _locStringResource.GetString("RESULTS_FILTER") & " : " & _locStringResource.GetString("VIEW_FAIL_ONLY")
 		End Select
 	End Sub

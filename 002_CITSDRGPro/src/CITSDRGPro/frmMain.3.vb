@@ -1,5 +1,5 @@
 Imports CommonCE
-Imports CITSDRGPro.CStringAndBitmapTools
+Imports CommonCE.CStringAndBitmapTools
 
 Namespace CITSDRGPro
 Partial Public Class frmMain
@@ -384,9 +384,9 @@ Partial Public Class frmMain
 
             ' A filter value other than these three leaves the status label unchanged.
             Select Case _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter
-                Case MEnums.eRESULTS_FILTER.RESULTS_FILTER_ALL : SetStatusLabel_ViewMode(_locStringResource.GetString("VIEW_ALL_DATA"))
-                Case MEnums.eRESULTS_FILTER.RESULTS_FILTER_PASS_ONLY : SetStatusLabel_ViewMode(_locStringResource.GetString("VIEW_PASS_ONLY"))
-                Case MEnums.eRESULTS_FILTER.RESULTS_FILTER_FAIL_ONLY : SetStatusLabel_ViewMode(_locStringResource.GetString("VIEW_FAIL_ONLY"))
+                Case MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS : SetStatusLabel_ViewMode(_locStringResource.GetString("VIEW_ALL_DATA"))
+                Case MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS : SetStatusLabel_ViewMode(_locStringResource.GetString("VIEW_PASS_ONLY"))
+                Case MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS : SetStatusLabel_ViewMode(_locStringResource.GetString("VIEW_FAIL_ONLY"))
             End Select
 
             Me.RefreshPrintPreviewControl()
@@ -871,7 +871,7 @@ Partial Public Class frmMain
 
     Private Sub TSMenuItem_Options_Language_EnglishGermanMulti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuItem_Options_Language_EnglishGermanMulti.Click
 
-        _mainGALRORENRef.LanguageOptionsSettings.Save_UI_LanguageSetting(MEnums.eLANGUAGE.ENGLISH_GERMAN_MULTI)
+        _mainGALRORENRef.LanguageOptionsSettings.Save_UI_LanguageSetting(MEnums.eLANGUAGE.SWISS)
         CheckEnglishGermanMiltiLanguageMenuSelection()
         MsgBox(_locStringResource.GetString("RESTARTDRG"))
 
@@ -887,7 +887,7 @@ Partial Public Class frmMain
 
     Private Sub TSMenuItem_Options_Language_ChineseSimplified_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuItem_Options_Language_ChineseSimplified.Click
 
-        _mainGALRORENRef.LanguageOptionsSettings.Save_UI_LanguageSetting(MEnums.eLANGUAGE.CHINESE_SIMPLIFIED)
+        _mainGALRORENRef.LanguageOptionsSettings.Save_UI_LanguageSetting(MEnums.eLANGUAGE.CHINESE)
         CheckChineseSimplifiedLanguageMenuSelection()
         MsgBox(_locStringResource.GetString("RESTARTDRG"))
 
@@ -895,7 +895,7 @@ Partial Public Class frmMain
 
     Private Sub TSMenuItem_Options_Language_ChineseTraditional_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuItem_Options_Language_ChineseTraditional.Click
 
-        _mainGALRORENRef.LanguageOptionsSettings.Save_UI_LanguageSetting(MEnums.eLANGUAGE.CHINESE_TRADITIONAL)
+        _mainGALRORENRef.LanguageOptionsSettings.Save_UI_LanguageSetting(MEnums.eLANGUAGE.CHINESE2)
         CheckChineseTraditionalLanguageMenuSelection()
         MsgBox(_locStringResource.GetString("RESTARTDRG"))
 
