@@ -13,7 +13,8 @@ Imports System.Xml
 
 Namespace CITSDRGPro
 ''' <summary>
-''' Builds the XML data stamp for the printed header from the first log row and the stamp options.
+''' Draws the printed page header: the logo and the XML data stamp built from the first log row
+''' and the stamp options.
 ''' </summary>
 Public Class CPrinter_Header
     Inherits Object
@@ -24,11 +25,16 @@ Public Class CPrinter_Header
 
 
     ''' <summary>
-    ''' This is a fresh CMainGALROREN of its own, so the stamp reads only the data and settings that
-    ''' instance holds.
+    ''' The engine handed in by the report engine on each Print call; the stamp reads the loaded
+    ''' log and the header data stamp settings from it.
     ''' </summary>
-    Private _mainGALRORENRef As New CMainGALROREN
+    Private _mainGALRORENRef As CMainGALROREN
     Private _sngHeaderBottomY As Single = 0.0!
+    ''' <summary>
+    ''' Space between the header and the top margin, and between the stamp and the logo, in page
+    ''' units (hundredths of an inch).
+    ''' </summary>
+    Private Const _sngHEADER_GAP As Single = 5.0!
 
     Private _myResources As System.Reflection.Assembly
     Private _locStringResource As Resources.ResourceManager
@@ -59,6 +65,46 @@ Public Class CPrinter_Header
 
 
 #Region "1xxx Methods"
+
+    ''' <summary>
+    ''' Draws the page header in the band above the top margin, as the footer uses the band below
+    ''' the bottom margin: the logo box right-aligned at the right margin and the data stamp from
+    ''' the left margin, both ending _sngHEADER_GAP above the top margin, which is HeaderBottomY.
+    ''' The logo is the product name fitted into the logo box. The stamp is drawn only when
+    ''' EnableDataStamp is set, in the stamp settings' font size (points) and colour, wrapped to
+    ''' the width left of the logo.
+    ''' </summary>
+    Public Sub Print(ByRef pev As System.Drawing.Printing.PrintPageEventArgs, ByVal psngLeftMargin As Single, ByVal psngTopMargin As Single, ByVal psngRightMargin As Single, ByVal psngBottomMargin As Single, ByVal pszeLogoSize As System.Drawing.SizeF, ByVal pblnShowLogo As Boolean, ByVal pfnt As System.Drawing.Font, ByVal pmainGALROREN As CMainGALROREN)
+        _mainGALRORENRef = pmainGALROREN
+        _sngHeaderBottomY = psngTopMargin - _sngHEADER_GAP
+
+        Dim sngStampRight As Single = psngRightMargin
+        If pblnShowLogo AndAlso pszeLogoSize.Width > 0 AndAlso pszeLogoSize.Height > 0 Then
+            Dim rctLogo As New RectangleF(psngRightMargin - pszeLogoSize.Width, _sngHeaderBottomY - pszeLogoSize.Height, pszeLogoSize.Width, pszeLogoSize.Height)
+            Dim strLogo As String = System.Windows.Forms.Application.ProductName
+            Dim szeText As SizeF = pev.Graphics.MeasureString(strLogo, pfnt)
+            Dim sngScale As Single = Min(1.0!, Min(rctLogo.Width / szeText.Width, rctLogo.Height / szeText.Height))
+            Using fntLogo As New Font(pfnt.FontFamily, pfnt.Size * sngScale, pfnt.Style, pfnt.Unit), _
+                  brshLogo As New SolidBrush(Color.Navy), _
+                  sfLogo As New StringFormat()
+                sfLogo.Alignment = StringAlignment.Far
+                sfLogo.LineAlignment = StringAlignment.Far
+                pev.Graphics.DrawString(strLogo, fntLogo, brshLogo, rctLogo, sfLogo)
+            End Using
+            sngStampRight = rctLogo.Left - _sngHEADER_GAP
+        End If
+
+        Dim stampSettings As SolroVo.COptionsSettings_CITS_HeaderDataStamp = _mainGALRORENRef.HeaderDataStampOptionsSettings
+        If stampSettings.EnableDataStamp AndAlso stampSettings.FontSize > 0 AndAlso sngStampRight > psngLeftMargin Then
+            Dim strStamp As String = CreateHeaderDataStamp()
+            Using fntStamp As New Font(pfnt.FontFamily, stampSettings.FontSize, FontStyle.Regular, GraphicsUnit.Point), _
+                  brshStamp As New SolidBrush(stampSettings.FontColor)
+                Dim sngWidth As Single = sngStampRight - psngLeftMargin
+                Dim sngHeight As Single = pev.Graphics.MeasureString(strStamp, fntStamp, CInt(Ceiling(sngWidth))).Height
+                pev.Graphics.DrawString(strStamp, fntStamp, brshStamp, New RectangleF(psngLeftMargin, _sngHeaderBottomY - sngHeight, sngWidth, sngHeight))
+            End Using
+        End If
+    End Sub
 
     Private Function CreateHeaderDataStamp() As String
 

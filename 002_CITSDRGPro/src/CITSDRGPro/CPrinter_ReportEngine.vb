@@ -173,6 +173,47 @@ Public Class CPrinter_ReportEngine
     Private _intResults_PreviousPageDataTableStartColumn As Integer
 
 
+    ''' <summary>
+    ''' Sets up everything the pages read. Page graphics work in hundredths of an inch, so the
+    ''' paddings, offsets and icon size are in those units; the report fonts are in points, and the
+    ''' data log fonts and number format come from the general settings. The header logo box is
+    ''' given a size here when nothing else has set one, since section titles start half its height
+    ''' below the top margin.
+    ''' </summary>
+    Public Sub New(ByVal pmainGALROREN As CMainGALROREN)
+        _mainGALRORENRef = pmainGALROREN
+
+        _myResources = System.Reflection.Assembly.Load("LocalizationResource")
+        _locStringResource = New System.Resources.ResourceManager("LocalizationResource.ResStrings", _myResources)
+
+        _fntPageHeaderFont = New Font("Arial", 10, FontStyle.Bold, GraphicsUnit.Point)
+        _fntPageFooterFont = New Font("Arial", 8, FontStyle.Regular, GraphicsUnit.Point)
+        _fntReportSectionHeaderFont = New Font("Arial", 12, FontStyle.Bold, GraphicsUnit.Point)
+        Update_DataLogFontSize()
+        Update_NumberPrecision()
+
+        _clr_Text = Color.Black
+        _clrFieldHeader = Color.LightSteelBlue
+        _brshFontBrush = New SolidBrush(_clr_Text)
+        _brshFontBrushDarkGreen = New SolidBrush(Color.DarkGreen)
+        _brshFontBrushDarkRed = New SolidBrush(Color.DarkRed)
+        _brshGuideFontBrush = New SolidBrush(Color.Green)
+        _penLine = New Pen(Color.Black, 0)
+
+        _IconSize = New Size(10, 10)
+        _sngCellPadding = 4
+        _sngColumnHeaderCellPadding = 3
+        _sngFooterTopOffset = 5
+        _inchMinMargins = New Printing.Margins(10, 10, 10, 10)
+        If MConstants._szePOLARLOGOSIZE.IsEmpty Then
+            MConstants._szePOLARLOGOSIZE = New SizeF(150, 40)
+        End If
+
+        NewPrintJobResetVariables()
+
+        _docDataDocument = New System.Drawing.Printing.PrintDocument()
+        Init_DefaultPageAndPrinterSettings()
+    End Sub
 
     Public ReadOnly Property PrintOptionsSettings() As COptionsSettings_CITS_Printer
         Get

@@ -483,16 +483,36 @@ Partial Public Class frmMain
 	End Sub
 
 	Private Sub TSMenuItem_Debug_DumpAllFieldHeaders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSMenuItem_Debug_DumpAllFieldHeaders.Click
+		MessageBox.Show(Me._mainGALRORENRef.CITS_Data.Debug_Dump_CombinedFieldHeadersCollection(), TSMenuItem_Debug_DumpAllFieldHeaders.Text)
 	End Sub
 
 	Private Sub TS_MenuItem_Debug_DumpSelectedDataLogFieldHeaders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TS_MenuItem_Debug_DumpSelectedDataLogFieldHeaders.Click
+		MessageBox.Show(Me.Debug_Dump_SelectedFields(True), TS_MenuItem_Debug_DumpSelectedDataLogFieldHeaders.Text)
 	End Sub
 
 	Private Sub TS_MenuItem_Debug_DumpSelectedTestFieldHeaders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TS_MenuItem_Debug_DumpSelectedTestFieldHeaders.Click
+		MessageBox.Show(Me.Debug_Dump_SelectedFields(False), TS_MenuItem_Debug_DumpSelectedTestFieldHeaders.Text)
 	End Sub
 
 	Private Sub TS_MenuItem_Debug_DumpResultsData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TS_MenuItem_Debug_DumpResultsData.Click
+		MessageBox.Show(CStr(Me._mainGALRORENRef.CITS_Data.Debug_Dump_ResultsData()), TS_MenuItem_Debug_DumpResultsData.Text)
 	End Sub
+
+	' The settings hold selected-field dumps only for log versions 1.10 to 1.91 (not 1.61); for
+	' any other version the text is empty.
+	Private Function Debug_Dump_SelectedFields(ByVal pblnDataLog As Boolean) As String
+		Dim s As SolroVo.COptionsSettings_CITS_TestList_And_Datalog = Me._mainGALRORENRef.TestListDatalogOptionsSettings
+		Select Case Me._mainGALRORENRef.CITS_Data.CITS_DataLog_Version
+			Case "1.91", "1.90" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_91_And_v1_90(), s.DEBUG_Dump_TestListFields_ArrayList_v1_91_And_v1_90())
+			Case "1.80" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_80(), s.DEBUG_Dump_TestListFields_ArrayList_v1_80())
+			Case "1.60" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_60(), s.DEBUG_Dump_TestListFields_ArrayList_v1_60())
+			Case "1.50" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_50(), s.DEBUG_Dump_TestListFields_ArrayList_v1_50())
+			Case "1.40" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_40(), s.DEBUG_Dump_TestListFields_ArrayList_v1_40())
+			Case "1.20" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_20(), s.DEBUG_Dump_TestListFields_ArrayList_v1_20())
+			Case "1.10" : Return If(pblnDataLog, s.DEBUG_Dump_DataLog_SelectedFields_ArrayList_v1_10(), s.DEBUG_Dump_TestListFields_ArrayList_v1_10())
+		End Select
+		Return ""
+	End Function
 
 	Private Sub TS_MenuItem_Window_ViewFullDataLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TS_MenuItem_Window_ViewFullDataLog.Click
 		Dim frmViewFull_DL As New frmViewFull_DataLog(Me._mainGALRORENRef)
