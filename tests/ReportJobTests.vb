@@ -1,0 +1,249 @@
+Imports System.Drawing.Printing
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' The report jobs (preview, print, page setup, field and section choices, stamp, font size and
+''' precision) run through CPrinter_ReportEngine as frmMain joins it, behind the licence check.
+''' </summary>
+Public Class ReportJobTests
+
+    Private Shared Function Imported() As CITSDRGPro.CMainGALROREN
+        Dim engine As New CITSDRGPro.CMainGALROREN()
+        engine.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
+        Using closer As New DialogCloser()
+            engine.Import_CITS_LogFile(CopyOfData("sample_v21_11.clf"))
+        End Using
+        Return engine
+    End Function
+
+    ''' <summary>Renders the report as frmMain's preview does (PageNo 0, preview mode) and returns the pages.</summary>
+    Private Shared Function Preview(ByVal pr As CITSDRGPro.CPrinter_ReportEngine) As PreviewPageInfo()
+        pr.PageNo = 0
+        pr.IsPreviewMode = True
+        Dim doc As PrintDocument = pr.GetPrintDocument
+        Dim ctl As New PreviewPrintController()
+        doc.PrintController = ctl
+        Dim intPages As Integer = 0
+        ' Stops a report that never ends after 30 pages.
+        Dim guard As PrintPageEventHandler = Sub(s, e)
+                                                  intPages += 1
+                                                  If intPages >= 30 Then e.HasMorePages = False
+                                              End Sub
+        AddHandler doc.PrintPage, guard
+        Try
+            doc.Print()
+        Finally
+            RemoveHandler doc.PrintPage, guard
+            doc.PrintController = New StandardPrintController()
+        End Try
+        Return ctl.GetPreviewPageInfo()
+    End Function
+
+    ''' <summary>Count of non-white pixels in a band of a page image.</summary>
+    Private Shared Function Ink(ByVal page As PreviewPageInfo, ByVal intTop As Integer, ByVal intBottom As Integer) As Integer
+        Dim bmp As New Drawing.Bitmap(page.Image)
+        Dim n As Integer = 0
+        For y As Integer = intTop To Math.Min(intBottom, bmp.Height - 1) Step 2
+            For x As Integer = 0 To bmp.Width - 1 Step 2
+                If bmp.GetPixel(x, y).GetBrightness() < 0.9 Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    Private Shared Function FindControl(Of T As Control)(ByVal parent As Control, ByVal strName As String) As T
+        Return CType(parent.Controls.Find(strName, True)(0), T)
+    End Function
+
+    ''' <summary>Job 7: after an import the preview has summary, test list, results and data log pages, one combo entry each.</summary>
+    <Fact>
+    Public Sub Preview_AfterImport_AllSectionsPagedAndComboFilled()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        Dim cbo As New ComboBox()
+        pr.SetPageNumberComboReference(cbo)
+
+        Dim pages = Preview(pr)
+
+        Assert.Equal(4, pages.Length)
+        Assert.Equal({1, 2, 3, 4}, cbo.Items.Cast(Of Integer)().ToArray())
+        Assert.True(Ink(pages(2), 0, pages(2).Image.Height) > 500)   ' the results table
+        ' A second preview (every refresh) starts a new job: same pages, combo not doubled.
+        Assert.Equal(4, Preview(pr).Length)
+        Assert.Equal(4, cbo.Items.Count)
+        For Each strIcon In {"Structure", "Stats", "UnTested", "Pass", "Fail"}
+            Assert.NotNull(GetType(CITSDRGPro.CPrinter_ReportEngine).Assembly.GetManifestResourceStream("CITSDRGPro." & strIcon & ".png"))
+        Next
+    End Sub
+
+    ''' <summary>Page rules: turning sections off drops their pages; the last section shown ends the job.</summary>
+    <Fact>
+    Public Sub Preview_SectionsOff_PagesDropped()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        engine.GeneralOptionsSettings.Show_Tests = False
+        engine.GeneralOptionsSettings.Show_Datalog = False
+        Assert.Equal(2, Preview(pr).Length)
+        engine.GeneralOptionsSettings.Show_Summary = False
+        engine.GeneralOptionsSettings.Show_Results = False
+        engine.GeneralOptionsSettings.Show_Datalog = True
+        Assert.Equal(1, Preview(pr).Length)
+        ' A larger data log font and landscape still end: more data log pages, never endless.
+        engine.GeneralOptionsSettings.Show_Results = True
+        engine.GeneralOptionsSettings.FontSize = 16
+        pr.Update_DataLogFontSize()
+        Assert.InRange(Preview(pr).Length, 2, 29)
+    End Sub
+
+    ''' <summary>Job 11: fields chosen in the two selectors are handed back, saved for the log version, and print.</summary>
+    <Fact>
+    Public Sub FieldSelection_Accept_SavedPerVersionAndPrinted()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        Dim before = Preview(pr)
+        Using frm As New CITSDRGPro.frmCITS_Test_DataLogFieldOptions(engine, 0)
+            frm.Show()
+            For Each strSelector In {"ObjectSelector_Tests", "ObjectSelector_DataLog"}
+                ' The user opens the selector's tab first; a hidden tab's buttons do nothing.
+                FindControl(Of TabControl)(frm, "TabControl1").SelectedTab = CType(FindControl(Of Control)(frm, strSelector).Parent, TabPage)
+                Dim sel = FindControl(Of Control)(frm, strSelector)
+                Dim lst = FindControl(Of ListBox)(sel, "lstbxAvailableObjects")
+                lst.SelectedIndex = 0
+                FindControl(Of Button)(sel, "btnAdd").PerformClick()
+            Next
+            FindControl(Of Button)(frm, "Button_OK").PerformClick()
+        End Using
+        Assert.Equal(1, engine.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion.Count)
+        Assert.Equal(1, engine.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion.Count)
+        Dim after = Preview(pr)
+        Assert.True(Ink(after(1), 0, after(1).Image.Height) > Ink(before(1), 0, before(1).Image.Height) + 100)
+        Assert.True(Ink(after(3), 0, after(3).Image.Height) > Ink(before(3), 0, before(3).Image.Height) + 100)
+
+        Dim reopened = Imported()
+        Assert.Equal(1, reopened.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion.Count)
+        Assert.Equal(1, reopened.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion.Count)
+    End Sub
+
+    ''' <summary>Job 14: the sections ticked in frmShowPrintDataOptions are the ones printed, and are saved.</summary>
+    <Fact>
+    Public Sub ShowPrintOptions_OK_ChosenSectionsPrintAndSaved()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        Using frm As New CITSDRGPro.frmShowPrintDataOptions(engine)
+            frm.Show()
+            FindControl(Of CheckBox)(frm, "CheckBox_ShowTests").Checked = False
+            FindControl(Of CheckBox)(frm, "CheckBox_ShowDatalog").Checked = False
+            FindControl(Of Button)(frm, "Button_OK").PerformClick()
+        End Using
+        Assert.Equal(2, Preview(pr).Length)
+        Dim saved As New SolroVo.COptionsSettings_CITS_General()
+        Assert.False(saved.Show_Tests)
+        Assert.False(saved.Show_Datalog)
+        Assert.True(saved.Show_Results)
+        engine.GeneralOptionsSettings.Show_Tests = True
+        engine.GeneralOptionsSettings.Show_Datalog = True
+        engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
+    End Sub
+
+    ''' <summary>Job 13: stamp options are saved, the XML preview shows them, and the stamp is drawn in the page header.</summary>
+    <Fact>
+    Public Sub DataStamp_Options_SavedPreviewedAndDrawn()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        engine.HeaderDataStampOptionsSettings.EnableDataStamp = False
+        Dim before = Preview(pr)
+        Using frm As New RaldeTec.frmHeaderDataStampOptions(engine.HeaderDataStampOptionsSettings)
+            frm.Show()
+            FindControl(Of TextBox)(frm, "txtDocClass").Text = "QA"
+            FindControl(Of CheckBox)(frm, "chkEnable").Checked = True
+            FindControl(Of CheckBox)(frm, "chkJobNumber").Checked = True
+            FindControl(Of Button)(frm, "ctnClose").PerformClick()
+        End Using
+        Dim saved As New SolroVo.COptionsSettings_CITS_HeaderDataStamp()
+        Assert.Equal("QA", saved.DocClass_Value)
+        Assert.True(saved.EnableDataStamp)
+        Using frm As New CITSDRGPro.frmDataStampPreview(engine.HeaderDataStampOptionsSettings)
+            Dim strXml As String = FindControl(Of RichTextBox)(frm, "rtxt").Text
+            Assert.Contains("<DocClass>QA</DocClass>", strXml)
+            Assert.Contains("XXXXXXX", strXml)
+        End Using
+        Dim after = Preview(pr)
+        ' The header band above the top margin (one inch) gains the stamp.
+        Assert.True(Ink(after(0), 0, 95) > Ink(before(0), 0, 95) + 20)
+    End Sub
+
+    ''' <summary>Job 15: a larger data-log font and more decimals redraw the results page; both saved.</summary>
+    <Fact>
+    Public Sub FontSizeAndPrecision_RedrawAndSaved()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        engine.GeneralOptionsSettings.Show_Summary = False
+        engine.GeneralOptionsSettings.Show_Tests = False
+        engine.GeneralOptionsSettings.Show_Datalog = False
+        Dim small = Preview(pr)(0)
+        engine.GeneralOptionsSettings.FontSize = 16
+        pr.Update_DataLogFontSize()
+        engine.GeneralOptionsSettings.NumberPrecision = 6
+        pr.Update_NumberPrecision()
+        Dim large = Preview(pr)(0)
+        Assert.True(Ink(large, 0, large.Image.Height) > Ink(small, 0, small.Image.Height) * 1.3)
+        engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
+        Dim saved As New SolroVo.COptionsSettings_CITS_General()
+        Assert.Equal(16, CInt(saved.FontSize))
+        Assert.Equal(6, saved.NumberPrecision)
+        engine.GeneralOptionsSettings.Show_Summary = True
+        engine.GeneralOptionsSettings.Show_Tests = True
+        engine.GeneralOptionsSettings.Show_Datalog = True
+        engine.GeneralOptionsSettings.FontSize = 8
+        engine.GeneralOptionsSettings.NumberPrecision = 0
+        engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
+    End Sub
+
+    ''' <summary>Job 9: print settings saved to the registry are applied to the next preview document; a cancelled page setup keeps them.</summary>
+    <Fact>
+    Public Sub PageSetup_SavedSettingsAppliedToPreviewDocument()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        engine.PrintOptionsSettings.PageOrientation = 0
+        engine.PrintOptionsSettings.InchMargins = New Margins(50, 60, 70, 80)
+        engine.PrintOptionsSettings.SaveAllPrintSettingsToRegistry()
+        Using closer As New DialogCloser()
+            Assert.Equal(DialogResult.Cancel, pr.ShowPageSetupDialog())
+        End Using
+        Dim reopened = Imported()
+        Dim doc = New CITSDRGPro.CPrinter_ReportEngine(reopened).GetPrintDocument
+        Assert.False(doc.DefaultPageSettings.Landscape)
+        Assert.Equal(New Margins(50, 60, 70, 80), doc.DefaultPageSettings.Margins)
+        reopened.PrintOptionsSettings.PageOrientation = 1
+        reopened.PrintOptionsSettings.InchMargins = New Margins(100, 100, 100, 100)
+        reopened.PrintOptionsSettings.SaveAllPrintSettingsToRegistry()
+    End Sub
+
+    ''' <summary>Job 8: Print_Start sends the four pages to the default printer (the CUPS PDF queue).</summary>
+    <Fact>
+    Public Sub Print_Start_JobReachesCups()
+        Dim engine = Imported()
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        Dim intBefore As Integer = CompletedJobs()
+        Dim intPages As Integer = 0
+        AddHandler pr.GetPrintDocument.PrintPage, Sub(s, e) intPages += 1
+        pr.Print_Start()
+        Assert.Equal(4, intPages)
+        Assert.True(pr.IsPreviewMode)
+        Dim sw = Diagnostics.Stopwatch.StartNew()
+        While CompletedJobs() <= intBefore AndAlso sw.Elapsed.TotalSeconds < 30
+            Threading.Thread.Sleep(500)
+        End While
+        Assert.True(CompletedJobs() > intBefore)
+    End Sub
+
+    Private Shared Function CompletedJobs() As Integer
+        Dim psi As New Diagnostics.ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using p = Diagnostics.Process.Start(psi)
+            Dim strOut = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return strOut.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Length
+        End Using
+    End Function
+End Class
