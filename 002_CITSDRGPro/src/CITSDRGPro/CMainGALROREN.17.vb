@@ -156,6 +156,8 @@ Partial Public Class CMainGALROREN
                         CITS_LogDataRowObj.LPE1At = Trim(SplitArray(iFloop).ToString)
                     Case 56
                         CITS_LogDataRowObj.LPE2At = Trim(SplitArray(iFloop).ToString)
+                    Case 57
+                        CITS_LogDataRowObj.LPEZ1 = Trim(SplitArray(iFloop).ToString)
                     Case 58
                         CITS_LogDataRowObj.LPEZ2 = Trim(SplitArray(iFloop).ToString)
                     Case 59
