@@ -34,7 +34,7 @@ Partial Public Class CMainGALROREN
     ''' Under the roaming application data folder of the current user; shared by CreateDebugLogFile
     ''' and AppendToDebugLogFile.
     ''' </summary>
-    Private _strDebugLogDirPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Examplesoft\CITS GALROREN Pro\"
+    Private _strDebugLogDirPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Examplesoft", "CITS GALROREN Pro") & IO.Path.DirectorySeparatorChar
     Private _strDebugLogFileName As String = "galroren_debug_log.txt"
     Private _myResources As Reflection.Assembly
     Private _locStringResource As System.Resources.ResourceManager
@@ -135,7 +135,7 @@ Partial Public Class CMainGALROREN
         ' Only the folder is created here. AppendText creates the log file itself on first write.
         If _generalOptionsSettings.DebugLoggerOn Then
             ' Same values as the field initializers, set again before the folder is checked.
-            _strDebugLogDirPath = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Examplesoft\CITS GALROREN Pro\"
+            _strDebugLogDirPath = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Examplesoft", "CITS GALROREN Pro") & IO.Path.DirectorySeparatorChar
             _strDebugLogFileName = "galroren_debug_log.txt"
             If System.IO.Directory.Exists(_strDebugLogDirPath) = False Then
                 System.IO.Directory.CreateDirectory(_strDebugLogDirPath)

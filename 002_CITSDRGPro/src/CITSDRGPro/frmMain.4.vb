@@ -212,6 +212,7 @@ Partial Public Class frmMain
 		If Not _mainGALRORENRef.GeneralOptionsSettings.DebugLoggerOn Then
 			TS_MenuItem_DebugLoggingToggle.Checked = True
 			_mainGALRORENRef.GeneralOptionsSettings.DebugLoggerOn = True
+			_mainGALRORENRef.CreateDebugLogFile()
 		ElseIf _mainGALRORENRef.GeneralOptionsSettings.DebugLoggerOn Then
 			TS_MenuItem_DebugLoggingToggle.Checked = False
 			_mainGALRORENRef.GeneralOptionsSettings.DebugLoggerOn = False
@@ -223,7 +224,7 @@ Partial Public Class frmMain
 	Private Sub TS_MenuItem_DebugLogFileShow_Click(sender As Object, e As EventArgs) Handles TS_MenuItem_DebugLogFileShow.Click
 
 		' Path to the debug log folder
-		Dim strLoggerPath As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Examplesoft\CITS GALROREN Pro\"
+		Dim strLoggerPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Examplesoft", "CITS GALROREN Pro") & IO.Path.DirectorySeparatorChar
 		' Passing a folder path makes the shell open it in Explorer; the folder sits under the
 		' per-user roaming AppData.
 		Diagnostics.Process.Start(strLoggerPath)
