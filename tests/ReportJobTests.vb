@@ -181,6 +181,10 @@ Public Class ReportJobTests
         engine.GeneralOptionsSettings.Show_Summary = False
         engine.GeneralOptionsSettings.Show_Tests = False
         engine.GeneralOptionsSettings.Show_Datalog = False
+        engine.GeneralOptionsSettings.FontSize = 8
+        pr.Update_DataLogFontSize()
+        engine.GeneralOptionsSettings.NumberPrecision = 0
+        pr.Update_NumberPrecision()
         Dim small = Preview(pr)(0)
         engine.GeneralOptionsSettings.FontSize = 16
         pr.Update_DataLogFontSize()
