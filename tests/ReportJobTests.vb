@@ -171,6 +171,8 @@ Public Class ReportJobTests
         Dim after = Preview(pr)
         ' The header band above the top margin (one inch) gains the stamp.
         Assert.True(Ink(after(0), 0, 95) > Ink(before(0), 0, 95) + 20)
+        saved.EnableDataStamp = False
+        saved.SaveAllSettingsToRegistry()
     End Sub
 
     ''' <summary>Job 15: a larger data-log font and more decimals redraw the results page; both saved.</summary>
