@@ -18,6 +18,11 @@ Public Class SummaryAndFilterTests
         End Using
         ' A header data stamp saved by another test carries the time, which would differ between renders.
         engine.HeaderDataStampOptionsSettings.EnableDataStamp = False
+        ' Every section shown, whatever another test saved, so page 1 is the summary alone.
+        engine.GeneralOptionsSettings.Show_Summary = True
+        engine.GeneralOptionsSettings.Show_Tests = True
+        engine.GeneralOptionsSettings.Show_Results = True
+        engine.GeneralOptionsSettings.Show_Datalog = True
         Return engine
     End Function
 
