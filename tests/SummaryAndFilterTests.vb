@@ -146,10 +146,16 @@ Public Class SummaryAndFilterTests
         Try
             Dim engine = Imported("sum_3boards.clf")
             Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+            ' A data-log field selected, so the filter decides which data-log rows print; the last
+            ' board passes, so fail-only ends the data log on a row it does not print.
+            Dim arlDataLog As ArrayList = engine.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion()
+            If arlDataLog.Count = 0 Then arlDataLog.Add(engine.TestListDatalogOptionsSettings.getDataLog_AvailableFields_ArrayList_For_CurrentVersion()(0))
             ChooseResultsOptions(engine, "RadioButton_ShowPassResultsOnly", True)
             Dim passOnly = Preview(pr)
             ChooseResultsOptions(engine, "RadioButton_ShowFailResultsOnly", True)
             Dim failOnly = Preview(pr)
+            ' The next preview starts again at the summary.
+            Assert.Equal(failOnly.Length, Preview(pr).Length)
             Assert.Equal(0, Pixels(failOnly(2), IsGreen))
             Assert.True(Pixels(failOnly(2), IsRed) > 10)
             ' Logged, passed, failed: 2, 2, 0 under pass-only and 1, 0, 1 under fail-only.

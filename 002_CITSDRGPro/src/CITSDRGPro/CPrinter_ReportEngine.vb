@@ -1927,11 +1927,11 @@ Public Class CPrinter_ReportEngine
 
                 SnapXPos(_sngLeftMargin)
                 _sngYPos += sngTotalDataRowHeight
-                'Check to see whether this row was the last row
-                If intRowLoopIndex = _mainGALRORENRef.CITS_Data.DataLog_DataTable.Rows.Count - 1 Then       'is this the last data row?
-                    ' The section completes only when the table's last row is printed.
-                    _blnDataLog_PrintCompleted = True
-                End If
+            End If
+            'Check to see whether this row was the last row
+            If intRowLoopIndex = _mainGALRORENRef.CITS_Data.DataLog_DataTable.Rows.Count - 1 Then       'is this the last data row?
+                ' The section completes when the table's last row is reached, printed or filtered out.
+                _blnDataLog_PrintCompleted = True
             End If
         Next
     End Sub
