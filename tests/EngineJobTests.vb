@@ -34,10 +34,6 @@ Public Class EngineJobTests
         End Using
     End Function
 
-    Private Shared Function EngineOf(ByVal frm As CITSDRGPro.frmMain) As CITSDRGPro.CMainGALROREN
-        Return CType(GetType(CITSDRGPro.frmMain).GetField("_mainGALRORENRef", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), CITSDRGPro.CMainGALROREN)
-    End Function
-
     ''' <summary>Job 2: a small log of each version builds the data-log, test-list and results tables.</summary>
     <Theory>
     <InlineData("1.10")> <InlineData("1.20")> <InlineData("1.40")> <InlineData("1.50")>
@@ -91,7 +87,7 @@ Public Class EngineJobTests
             frm.Import_CITS_LogFile(txt)
             Assert.Single(closer.Seen)
             Assert.StartsWith("MessageBoxForm", closer.Seen(0))
-            Assert.Equal(0, EngineOf(frm).CITS_Data.DataLog_ValuesRowColl.Count)
+            Assert.Equal(0, CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN).CITS_Data.DataLog_ValuesRowColl.Count)
             frm.Dispose()
         End Using
     End Sub
@@ -108,7 +104,7 @@ Public Class EngineJobTests
             frm.Import_CITS_LogFile(CopyOfData("eng_v17_10.clf"))
             Assert.Empty(closer.Seen)
             Assert.EndsWith("eng_v17_10_1.galroren", frm.Text)
-            Assert.Equal(4, EngineOf(frm).CITS_Data.DataLog_DataTable.Rows.Count)
+            Assert.Equal(4, CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN).CITS_Data.DataLog_DataTable.Rows.Count)
             frm.Dispose()
         End Using
     End Sub
@@ -214,12 +210,12 @@ Public Class EngineJobTests
             closer.Seen.Clear()
             frm.ImportLogFile_ExternalEvent(clf)
             Assert.Single(closer.Seen, Function(s) s.StartsWith("frmNotActivated"))
-            Assert.Equal(0, EngineOf(frm).CITS_Data.DataLog_ValuesRowColl.Count)
+            Assert.Equal(0, CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN).CITS_Data.DataLog_ValuesRowColl.Count)
             closer.Seen.Clear()
             frm.OpenGALRORENFile_ExternalEvent(report)
             Assert.Empty(closer.Seen)
             Assert.EndsWith("eng_v21_11.galroren", frm.Text)
-            Assert.Equal(AllTables(engine), AllTables(EngineOf(frm)))
+            Assert.Equal(AllTables(engine), AllTables(CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN)))
             frm.Dispose()
         End Using
     End Sub

@@ -8,41 +8,8 @@ Imports Xunit
 ''' </summary>
 Public Class ReportJobTests
 
-    Private Shared Function Imported() As CITSDRGPro.CMainGALROREN
-        Dim engine As New CITSDRGPro.CMainGALROREN()
-        engine.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
-        Using closer As New DialogCloser()
-            engine.Import_CITS_LogFile(CopyOfData("sample_v21_11.clf"))
-        End Using
-        Return engine
-    End Function
-
-    ''' <summary>Renders the report as frmMain's preview does (PageNo 0, preview mode) and returns the pages.</summary>
-    Private Shared Function Preview(ByVal pr As CITSDRGPro.CPrinter_ReportEngine) As PreviewPageInfo()
-        pr.PageNo = 0
-        pr.IsPreviewMode = True
-        Dim doc As PrintDocument = pr.GetPrintDocument
-        Dim ctl As New PreviewPrintController()
-        doc.PrintController = ctl
-        Dim intPages As Integer = 0
-        ' Stops a report that never ends after 30 pages.
-        Dim guard As PrintPageEventHandler = Sub(s, e)
-                                                  intPages += 1
-                                                  If intPages >= 30 Then e.HasMorePages = False
-                                              End Sub
-        AddHandler doc.PrintPage, guard
-        Try
-            doc.Print()
-        Finally
-            RemoveHandler doc.PrintPage, guard
-            doc.PrintController = New StandardPrintController()
-        End Try
-        Return ctl.GetPreviewPageInfo()
-    End Function
-
     ''' <summary>Count of non-white pixels in a band of a page image.</summary>
-    Private Shared Function Ink(ByVal page As PreviewPageInfo, ByVal intTop As Integer, ByVal intBottom As Integer) As Integer
-        Dim bmp As New Drawing.Bitmap(page.Image)
+    Private Shared Function Ink(ByVal bmp As Drawing.Bitmap, ByVal intTop As Integer, ByVal intBottom As Integer) As Integer
         Dim n As Integer = 0
         For y As Integer = intTop To Math.Min(intBottom, bmp.Height - 1) Step 2
             For x As Integer = 0 To bmp.Width - 1 Step 2
@@ -50,10 +17,6 @@ Public Class ReportJobTests
             Next
         Next
         Return n
-    End Function
-
-    Private Shared Function FindControl(Of T As Control)(ByVal parent As Control, ByVal strName As String) As T
-        Return CType(parent.Controls.Find(strName, True)(0), T)
     End Function
 
     ''' <summary>Job 7: after an import the preview has summary, test list, results and data log pages, one combo entry each.</summary>
@@ -68,7 +31,7 @@ Public Class ReportJobTests
 
         Assert.Equal(4, pages.Length)
         Assert.Equal({1, 2, 3, 4}, cbo.Items.Cast(Of Integer)().ToArray())
-        Assert.True(Ink(pages(2), 0, pages(2).Image.Height) > 500)   ' the results table
+        Assert.True(Ink(pages(2), 0, pages(2).Height) > 500)   ' the results table
         ' A second preview (every refresh) starts a new job: same pages, combo not doubled.
         Assert.Equal(4, Preview(pr).Length)
         Assert.Equal(4, cbo.Items.Count)
@@ -117,8 +80,8 @@ Public Class ReportJobTests
         Assert.Equal(1, engine.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion.Count)
         Assert.Equal(1, engine.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion.Count)
         Dim after = Preview(pr)
-        Assert.True(Ink(after(1), 0, after(1).Image.Height) > Ink(before(1), 0, before(1).Image.Height) + 100)
-        Assert.True(Ink(after(3), 0, after(3).Image.Height) > Ink(before(3), 0, before(3).Image.Height) + 100)
+        Assert.True(Ink(after(1), 0, after(1).Height) > Ink(before(1), 0, before(1).Height) + 100)
+        Assert.True(Ink(after(3), 0, after(3).Height) > Ink(before(3), 0, before(3).Height) + 100)
 
         Dim reopened = Imported()
         Assert.Equal(1, reopened.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion.Count)
@@ -193,7 +156,7 @@ Public Class ReportJobTests
         engine.GeneralOptionsSettings.NumberPrecision = 6
         pr.Update_NumberPrecision()
         Dim large = Preview(pr)(0)
-        Assert.True(Ink(large, 0, large.Image.Height) > Ink(small, 0, small.Image.Height) * 1.3)
+        Assert.True(Ink(large, 0, large.Height) > Ink(small, 0, small.Height) * 1.3)
         engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
         Dim saved As New SolroVo.COptionsSettings_CITS_General()
         Assert.Equal(16, CInt(saved.FontSize))

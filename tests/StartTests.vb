@@ -17,15 +17,4 @@ Public Class StartTests
             Assert.True(frm.IsDisposed OrElse Not frm.Visible)
         End Using
     End Sub
-
-    <Fact>
-    Public Sub Import_v21_11_BuildsTables()
-        Dim engine As New CITSDRGPro.CMainGALROREN()
-        engine.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
-        Using closer As New DialogCloser()
-            engine.Import_CITS_LogFile(CopyOfData("sample_v21_11.clf"))
-            Console.WriteLine(String.Join(" | ", closer.Seen))
-        End Using
-        Console.WriteLine("version " & engine.CITS_Data.CITS_DataLog_Version & " dl rows " & engine.CITS_Data.DataLog_DataTable.Rows.Count & " tl " & engine.CITS_Data.TestList_DataTable.Rows.Count & " res " & engine.CITS_Data.Results_DataTable.Rows.Count)
-    End Sub
 End Class

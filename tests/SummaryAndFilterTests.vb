@@ -9,45 +9,6 @@ Imports Xunit
 ''' </summary>
 Public Class SummaryAndFilterTests
 
-''' <summary>Imports a log as File > Import does; sum_3boards.clf has boards 1 and 3 passing, board 2 failing.</summary>
-    Private Shared Function Imported(Optional ByVal strFile As String = "sample_v21_11.clf") As CITSDRGPro.CMainGALROREN
-        Dim engine As New CITSDRGPro.CMainGALROREN()
-        engine.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
-        Using closer As New DialogCloser()
-            engine.Import_CITS_LogFile(CopyOfData(strFile))
-        End Using
-        ' A header data stamp saved by another test carries the time, which would differ between renders.
-        engine.HeaderDataStampOptionsSettings.EnableDataStamp = False
-        ' Every section shown, whatever another test saved, so page 1 is the summary alone.
-        engine.GeneralOptionsSettings.Show_Summary = True
-        engine.GeneralOptionsSettings.Show_Tests = True
-        engine.GeneralOptionsSettings.Show_Results = True
-        engine.GeneralOptionsSettings.Show_Datalog = True
-        Return engine
-    End Function
-
-    ''' <summary>Renders the report as frmMain's preview does and returns the page images.</summary>
-    Private Shared Function Preview(ByVal pr As CITSDRGPro.CPrinter_ReportEngine) As Bitmap()
-        pr.PageNo = 0
-        pr.IsPreviewMode = True
-        Dim doc As PrintDocument = pr.GetPrintDocument
-        Dim ctl As New PreviewPrintController()
-        doc.PrintController = ctl
-        Dim intPages As Integer = 0
-        Dim guard As PrintPageEventHandler = Sub(s, e)
-                                                  intPages += 1
-                                                  If intPages >= 30 Then e.HasMorePages = False
-                                              End Sub
-        AddHandler doc.PrintPage, guard
-        Try
-            doc.Print()
-        Finally
-            RemoveHandler doc.PrintPage, guard
-            doc.PrintController = New StandardPrintController()
-        End Try
-        Return ctl.GetPreviewPageInfo().Select(Function(p) New Bitmap(p.Image)).ToArray()
-    End Function
-
     ''' <summary>Count of pixels (every second one) that the test picks.</summary>
     Private Shared Function Pixels(ByVal bmp As Bitmap, ByVal pick As Func(Of Color, Boolean)) As Integer
         Dim n As Integer = 0
@@ -77,10 +38,6 @@ Public Class SummaryAndFilterTests
             blnInBand = blnDiff
         Next
         Return n
-    End Function
-
-    Private Shared Function FindControl(Of T As Control)(ByVal parent As Control, ByVal strName As String) As T
-        Return CType(parent.Controls.Find(strName, True)(0), T)
     End Function
 
     ''' <summary>The results dialog as frmMain.DisplayResultsOptions runs it: OK, then the table is rebuilt.</summary>

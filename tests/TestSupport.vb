@@ -38,14 +38,69 @@ Public NotInheritable Class DialogCloser
     End Sub
 End Class
 
-Public Module TestFiles
+Public Module TestHelpers
     ''' <summary>A copy of a file of tests/data in a new folder, so a job may change or rename it.</summary>
     Public Function CopyOfData(ByVal pstrName As String) As String
         Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(strDir)
-        Dim strSource As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(TestFiles).Assembly.Location), "data", pstrName)
+        Dim strSource As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(TestHelpers).Assembly.Location), "data", pstrName)
         Dim strCopy As String = IO.Path.Combine(strDir, pstrName)
         IO.File.Copy(strSource, strCopy)
         Return strCopy
+    End Function
+
+    ''' <summary>
+    ''' An engine with a log imported as File > Import does, every section shown and the header
+    ''' stamp (which carries the time) off, whatever another test saved.
+    ''' </summary>
+    Public Function Imported(Optional ByVal pstrFile As String = "sample_v21_11.clf") As CITSDRGPro.CMainGALROREN
+        Dim engine As New CITSDRGPro.CMainGALROREN()
+        engine.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
+        Using closer As New DialogCloser()
+            engine.Import_CITS_LogFile(CopyOfData(pstrFile))
+        End Using
+        engine.HeaderDataStampOptionsSettings.EnableDataStamp = False
+        engine.GeneralOptionsSettings.Show_Summary = True
+        engine.GeneralOptionsSettings.Show_Tests = True
+        engine.GeneralOptionsSettings.Show_Results = True
+        engine.GeneralOptionsSettings.Show_Datalog = True
+        Return engine
+    End Function
+
+    ''' <summary>
+    ''' Renders the report as frmMain's preview does (PageNo 0, preview mode) and returns the page
+    ''' images; a report that never ends is stopped after 30 pages.
+    ''' </summary>
+    Public Function Preview(ByVal pr As CITSDRGPro.CPrinter_ReportEngine) As Drawing.Bitmap()
+        pr.PageNo = 0
+        pr.IsPreviewMode = True
+        Dim doc As Drawing.Printing.PrintDocument = pr.GetPrintDocument
+        Dim ctl As New Drawing.Printing.PreviewPrintController()
+        doc.PrintController = ctl
+        Dim intPages As Integer = 0
+        Dim guard As Drawing.Printing.PrintPageEventHandler = Sub(s, e)
+                                                                  intPages += 1
+                                                                  If intPages >= 30 Then e.HasMorePages = False
+                                                              End Sub
+        AddHandler doc.PrintPage, guard
+        Try
+            doc.Print()
+        Finally
+            RemoveHandler doc.PrintPage, guard
+            doc.PrintController = New Drawing.Printing.StandardPrintController()
+        End Try
+        Return ctl.GetPreviewPageInfo().Select(Function(p) New Drawing.Bitmap(p.Image)).ToArray()
+    End Function
+
+    Public Function FindControl(Of T As Control)(ByVal parent As Control, ByVal pstrName As String) As T
+        Return CType(parent.Controls.Find(pstrName, True)(0), T)
+    End Function
+
+    ''' <summary>A private part of frmMain: a field, or a WithEvents control (a property over a field).</summary>
+    Public Function MainFormMember(ByVal frm As CITSDRGPro.frmMain, ByVal pstrName As String) As Object
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim prop As Reflection.PropertyInfo = GetType(CITSDRGPro.frmMain).GetProperty(pstrName, flags)
+        If prop IsNot Nothing Then Return prop.GetValue(frm)
+        Return GetType(CITSDRGPro.frmMain).GetField(pstrName, flags).GetValue(frm)
     End Function
 End Module

@@ -11,30 +11,18 @@ Public Class UiJobTests
 
     Private Const cKey As String = "Software\Polar\CITS GALROREN Pro"
 
-    Private Shared Function Field(ByVal frm As CITSDRGPro.frmMain, ByVal pstrName As String) As Object
-        ' WithEvents fields are Friend properties over a private "_Name" field.
-        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim prop As PropertyInfo = GetType(CITSDRGPro.frmMain).GetProperty(pstrName, flags)
-        If prop IsNot Nothing Then Return prop.GetValue(frm)
-        Return GetType(CITSDRGPro.frmMain).GetField(pstrName, flags).GetValue(frm)
-    End Function
-
     Private Shared Sub Click(ByVal frm As CITSDRGPro.frmMain, ByVal pstrItem As String)
-        CType(Field(frm, pstrItem), ToolStripItem).PerformClick()
+        CType(MainFormMember(frm, pstrItem), ToolStripItem).PerformClick()
         Application.DoEvents()
     End Sub
-
-    Private Shared Function Engine(ByVal frm As CITSDRGPro.frmMain) As CITSDRGPro.CMainGALROREN
-        Return CType(Field(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN)
-    End Function
 
     ''' <summary>Job 17: logging switched on from the menu writes the log into the folder Show opens.</summary>
     <Fact>
     Public Sub DebugLogging_ToggledOn_LogLandsInTheFolderShown()
         Using closer As New DialogCloser()
             Dim frm As New CITSDRGPro.frmMain()
-            Dim eng As CITSDRGPro.CMainGALROREN = Engine(frm)
-            Dim item As ToolStripMenuItem = CType(Field(frm, "TS_MenuItem_DebugLoggingToggle"), ToolStripMenuItem)
+            Dim eng As CITSDRGPro.CMainGALROREN = CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN)
+            Dim item As ToolStripMenuItem = CType(MainFormMember(frm, "TS_MenuItem_DebugLoggingToggle"), ToolStripMenuItem)
             Click(frm, "TS_MenuItem_DebugLoggingToggle")
             Assert.True(eng.GeneralOptionsSettings.DebugLoggerOn)
             Assert.True(item.Checked)
@@ -67,7 +55,7 @@ Public Class UiJobTests
                 Click(frm, "TSMenuItem_Options_Language_" & kv.Key)
                 Assert.Equal(kv.Value, New SolroVo.COptionsSettings_CITS_Language().Read_UI_LanguageSetting())
                 For Each other As String In items.Keys
-                    Assert.Equal(other = kv.Key, CType(Field(frm, "TSMenuItem_Options_Language_" & other), ToolStripMenuItem).Checked)
+                    Assert.Equal(other = kv.Key, CType(MainFormMember(frm, "TSMenuItem_Options_Language_" & other), ToolStripMenuItem).Checked)
                 Next
                 Assert.Equal(intSeen + 1, closer.Seen.Count)
             Next
@@ -81,7 +69,7 @@ Public Class UiJobTests
         Using closer As New DialogCloser()
             frm = New CITSDRGPro.frmMain()
         End Using
-        Dim eng As CITSDRGPro.CMainGALROREN = Engine(frm)
+        Dim eng As CITSDRGPro.CMainGALROREN = CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN)
         eng.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
         eng.Import_CITS_LogFile(CopyOfData("sample_v21_11.clf"))
         ' Each view window is closed once its grid's rows are counted.
@@ -144,7 +132,7 @@ Public Class UiJobTests
         Using closer As New DialogCloser()
             Dim frm As New CITSDRGPro.frmMain()
             Dim intSeen As Integer = closer.Seen.Count
-            Dim eng As CITSDRGPro.CMainGALROREN = Engine(frm)
+            Dim eng As CITSDRGPro.CMainGALROREN = CType(MainFormMember(frm, "_mainGALRORENRef"), CITSDRGPro.CMainGALROREN)
             Click(frm, "TS_MenuItem_FontSize_13")
             Click(frm, "TS_MenuItem_NumberPrecision_3dp")
             Click(frm, "TSMenuItem_File_Exit")
@@ -182,17 +170,9 @@ Public Class UiJobTests
             New RaldeTec.frmHeaderDataStampOptions(eng.HeaderDataStampOptionsSettings),
             New MelbeBex.frmAbout(),
             New MelbeBex.frmFadeMsgBox("fade")}
-        Dim strShots As String = Environment.GetEnvironmentVariable("UI_SHOTS")
         For Each f As Form In forms
             f.Show()
             Application.DoEvents()
-            If strShots <> "" Then
-                f.Location = New Drawing.Point(0, 0)
-                Application.DoEvents()
-                Threading.Thread.Sleep(300)
-                Application.DoEvents()
-                Diagnostics.Process.Start("import", "-window root """ & IO.Path.Combine(strShots, f.GetType().FullName & ".png") & """").WaitForExit()
-            End If
             Assert.True(f.Controls.Count > 0 OrElse f.BackgroundImage IsNot Nothing, f.GetType().Name)
             f.Close()
         Next
