@@ -1,7 +1,8 @@
 Namespace CITSDRGPro
 ''' <summary>
 ''' Licence expiry warning shown at startup: the application name as title and the caller's
-''' days-remaining text as the message.
+''' days-remaining text as the message. frmLicenceInformation and frmLicenseAgreement use the
+''' same title, message and OK layout.
 ''' </summary>
 Public Class frmLicenceDaysRemaining
 

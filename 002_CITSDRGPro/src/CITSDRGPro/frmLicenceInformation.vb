@@ -1,17 +1,15 @@
 Namespace CITSDRGPro
 ''' <summary>
-''' Shows the end date of the current licence.
+''' Shows the end date of the current licence, in the layout of frmLicenceDaysRemaining.
 ''' </summary>
 Public Class frmLicenceInformation
+	Inherits frmLicenceDaysRemaining
 
 	Private _strLicenceEndDate As String = ""
 
 	Public Sub New()
-
-		' This call is required by the Windows Form Designer.
-		InitializeComponent()
-
-		lblTitle.Text = Application.ProductName
+		MyBase.New(Application.ProductName)
+		Me.Text = "Licence Information"
 		LicenceEndDate = ""
 	End Sub
 
@@ -27,10 +25,6 @@ Public Class frmLicenceInformation
 			lblMessage.Text = "Licence end date: " & value
 		End Set
 	End Property
-
-	Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-		Me.Close()
-	End Sub
 
 End Class
 End Namespace

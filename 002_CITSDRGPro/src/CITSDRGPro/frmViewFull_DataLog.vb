@@ -4,7 +4,8 @@ Option Strict On
 Namespace CITSDRGPro
 ''' <summary>
 ''' Window menu view of the engine's data log table (CITS_Data.DataLog_DataTable) in a
-''' read-only grid bound to the table.
+''' read-only grid bound to the table. frmViewFull_TestList_Datatable and
+''' frmViewFull_Results_Datatable show their tables in the same form.
 ''' </summary>
 Public Class frmViewFull_DataLog
 
@@ -14,12 +15,19 @@ Public Class frmViewFull_DataLog
 #End Region
 
     Public Sub New(ByVal pmainGALROREN As CMainGALROREN)
+        Me.New("SECTION_DATALOG", pmainGALROREN.CITS_Data.DataLog_DataTable)
+    End Sub
+
+    ''' <summary>
+    ''' The window is titled with the string of pstrTitleKey and shows pdtaTable.
+    ''' </summary>
+    Protected Sub New(ByVal pstrTitleKey As String, ByVal pdtaTable As DataTable)
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.Text = _locStringResource.GetString("SECTION_DATALOG")
-        dgvData.DataSource = pmainGALROREN.CITS_Data.DataLog_DataTable
+        Me.Text = _locStringResource.GetString(pstrTitleKey)
+        dgvData.DataSource = pdtaTable
     End Sub
 
 End Class

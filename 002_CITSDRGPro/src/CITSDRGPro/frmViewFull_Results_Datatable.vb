@@ -3,23 +3,14 @@ Option Strict On
 
 Namespace CITSDRGPro
 ''' <summary>
-''' Window menu view of the results table it is handed, in a read-only grid bound to the
-''' table.
+''' Window menu view of the results table it is handed, in the read-only grid of
+''' frmViewFull_DataLog.
 ''' </summary>
 Public Class frmViewFull_Results_Datatable
-
-#Region " Variables for Resources "
-    Dim _myResources As System.Reflection.Assembly = System.Reflection.Assembly.Load("LocalizationResource")
-    Dim _locStringResource As System.Resources.ResourceManager = New System.Resources.ResourceManager("LocalizationResource.ResStrings", _myResources)
-#End Region
+    Inherits frmViewFull_DataLog
 
     Public Sub New(ByVal pdtaResults As DataTable)
-
-        ' This call is required by the Windows Form Designer.
-        InitializeComponent()
-
-        Me.Text = _locStringResource.GetString("SECTION_RESULTS")
-        dgvData.DataSource = pdtaResults
+        MyBase.New("SECTION_RESULTS", pdtaResults)
     End Sub
 
 End Class

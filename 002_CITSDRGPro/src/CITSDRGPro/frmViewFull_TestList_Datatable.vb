@@ -3,23 +3,14 @@ Option Strict On
 
 Namespace CITSDRGPro
 ''' <summary>
-''' Window menu view of the test list table it is handed, in a read-only grid bound to the
-''' table.
+''' Window menu view of the test list table it is handed, in the read-only grid of
+''' frmViewFull_DataLog.
 ''' </summary>
 Public Class frmViewFull_TestList_Datatable
-
-#Region " Variables for Resources "
-    Dim _myResources As System.Reflection.Assembly = System.Reflection.Assembly.Load("LocalizationResource")
-    Dim _locStringResource As System.Resources.ResourceManager = New System.Resources.ResourceManager("LocalizationResource.ResStrings", _myResources)
-#End Region
+    Inherits frmViewFull_DataLog
 
     Public Sub New(ByVal pdtaTestList As DataTable)
-
-        ' This call is required by the Windows Form Designer.
-        InitializeComponent()
-
-        Me.Text = _locStringResource.GetString("SECTION_TESTLIST")
-        dgvData.DataSource = pdtaTestList
+        MyBase.New("SECTION_TESTLIST", pdtaTestList)
     End Sub
 
 End Class
