@@ -8,17 +8,6 @@ Imports Xunit
 ''' </summary>
 Public Class ReportJobTests
 
-    ''' <summary>Count of non-white pixels in a band of a page image.</summary>
-    Private Shared Function Ink(ByVal bmp As Drawing.Bitmap, ByVal intTop As Integer, ByVal intBottom As Integer) As Integer
-        Dim n As Integer = 0
-        For y As Integer = intTop To Math.Min(intBottom, bmp.Height - 1) Step 2
-            For x As Integer = 0 To bmp.Width - 1 Step 2
-                If bmp.GetPixel(x, y).GetBrightness() < 0.9 Then n += 1
-            Next
-        Next
-        Return n
-    End Function
-
     ''' <summary>Job 7: after an import the preview has summary, test list, results and data log pages, one combo entry each.</summary>
     <Fact>
     Public Sub Preview_AfterImport_AllSectionsPagedAndComboFilled()
@@ -31,7 +20,7 @@ Public Class ReportJobTests
 
         Assert.Equal(4, pages.Length)
         Assert.Equal({1, 2, 3, 4}, cbo.Items.Cast(Of Integer)().ToArray())
-        Assert.True(Ink(pages(2), 0, pages(2).Height) > 500)   ' the results table
+        Assert.True(Pixels(pages(2), IsInk) > 500)   ' the results table
         ' A second preview (every refresh) starts a new job: same pages, combo not doubled.
         Assert.Equal(4, Preview(pr).Length)
         Assert.Equal(4, cbo.Items.Count)
@@ -80,8 +69,8 @@ Public Class ReportJobTests
         Assert.Equal(1, engine.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion.Count)
         Assert.Equal(1, engine.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion.Count)
         Dim after = Preview(pr)
-        Assert.True(Ink(after(1), 0, after(1).Height) > Ink(before(1), 0, before(1).Height) + 100)
-        Assert.True(Ink(after(3), 0, after(3).Height) > Ink(before(3), 0, before(3).Height) + 100)
+        Assert.True(Pixels(after(1), IsInk) > Pixels(before(1), IsInk) + 100)
+        Assert.True(Pixels(after(3), IsInk) > Pixels(before(3), IsInk) + 100)
 
         Dim reopened = Imported()
         Assert.Equal(1, reopened.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion.Count)
@@ -133,7 +122,7 @@ Public Class ReportJobTests
         End Using
         Dim after = Preview(pr)
         ' The header band above the top margin (one inch) gains the stamp.
-        Assert.True(Ink(after(0), 0, 95) > Ink(before(0), 0, 95) + 20)
+        Assert.True(Pixels(after(0), IsInk, 95) > Pixels(before(0), IsInk, 95) + 20)
         saved.EnableDataStamp = False
         saved.SaveAllSettingsToRegistry()
     End Sub
@@ -156,7 +145,7 @@ Public Class ReportJobTests
         engine.GeneralOptionsSettings.NumberPrecision = 6
         pr.Update_NumberPrecision()
         Dim large = Preview(pr)(0)
-        Assert.True(Ink(large, 0, large.Height) > Ink(small, 0, small.Height) * 1.3)
+        Assert.True(Pixels(large, IsInk) > Pixels(small, IsInk) * 1.3)
         engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
         Dim saved As New SolroVo.COptionsSettings_CITS_General()
         Assert.Equal(16, CInt(saved.FontSize))

@@ -9,21 +9,9 @@ Imports Xunit
 ''' </summary>
 Public Class SummaryAndFilterTests
 
-    ''' <summary>Count of pixels (every second one) that the test picks.</summary>
-    Private Shared Function Pixels(ByVal bmp As Bitmap, ByVal pick As Func(Of Color, Boolean)) As Integer
-        Dim n As Integer = 0
-        For y As Integer = 0 To bmp.Height - 1 Step 2
-            For x As Integer = 0 To bmp.Width - 1 Step 2
-                If pick(bmp.GetPixel(x, y)) Then n += 1
-            Next
-        Next
-        Return n
-    End Function
-
     Private Shared ReadOnly IsRed As Func(Of Color, Boolean) = Function(c) c.R > 150 AndAlso c.G < 80 AndAlso c.B < 80
     Private Shared ReadOnly IsGreen As Func(Of Color, Boolean) = Function(c) c.G > 120 AndAlso c.R < 80 AndAlso c.B < 80
     Private Shared ReadOnly IsBlue As Func(Of Color, Boolean) = Function(c) c.B > 200 AndAlso c.R < 60 AndAlso c.G < 60
-    Private Shared ReadOnly IsInk As Func(Of Color, Boolean) = Function(c) c.GetBrightness() < 0.9
 
     ''' <summary>Number of separate bands of pixel rows in which two page images differ.</summary>
     Private Shared Function DiffBands(ByVal a As Bitmap, ByVal b As Bitmap) As Integer

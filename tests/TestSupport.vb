@@ -92,6 +92,19 @@ Public Module TestHelpers
         Return ctl.GetPreviewPageInfo().Select(Function(p) New Drawing.Bitmap(p.Image)).ToArray()
     End Function
 
+    Public ReadOnly IsInk As Func(Of Drawing.Color, Boolean) = Function(c) c.GetBrightness() < 0.9
+
+    ''' <summary>Count of pixels (every second one) of a page image, down to row intBottom, that the test picks.</summary>
+    Public Function Pixels(ByVal bmp As Drawing.Bitmap, ByVal pick As Func(Of Drawing.Color, Boolean), Optional ByVal intBottom As Integer = Integer.MaxValue) As Integer
+        Dim n As Integer = 0
+        For y As Integer = 0 To Math.Min(intBottom, bmp.Height - 1) Step 2
+            For x As Integer = 0 To bmp.Width - 1 Step 2
+                If pick(bmp.GetPixel(x, y)) Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
     Public Function FindControl(Of T As Control)(ByVal parent As Control, ByVal pstrName As String) As T
         Return CType(parent.Controls.Find(pstrName, True)(0), T)
     End Function
