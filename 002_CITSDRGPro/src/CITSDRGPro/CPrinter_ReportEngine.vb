@@ -3674,8 +3674,9 @@ Public Class CPrinter_ReportEngine
     End Function
     ''' <summary>
     ''' Stored margins are in hundredths of an inch. In metric regions they are converted to tenths
-    ''' of a millimetre before the dialog is shown, so 100 (one inch) becomes 254 and the minimum of
-    ''' 10 becomes about 25.
+    ''' of a millimetre before Windows' dialog is shown, so 100 (one inch) becomes 254 and the minimum
+    ''' of 10 becomes about 25. Mono's dialog shows hundredths of an inch in millimetres itself, so it
+    ''' is handed them unconverted.
     ''' </summary>
     Public Function ShowPageSetupDialog() As DialogResult
         Try
@@ -3692,7 +3693,8 @@ Public Class CPrinter_ReportEngine
             _inchMinMargins.Left = 10
             _inchMinMargins.Right = 10
             _inchMinMargins.Bottom = 10
-            If System.Globalization.RegionInfo.CurrentRegion.IsMetric = True Then
+            Dim blnMonoDialog As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+            If System.Globalization.RegionInfo.CurrentRegion.IsMetric = True AndAlso Not blnMonoDialog Then
                 'If not using inch, but mm as unit
                 Dim tenMm_MetricMargins As New Printing.Margins
                 Dim tenmm_MinMargins As New Printing.Margins
@@ -3724,6 +3726,13 @@ Public Class CPrinter_ReportEngine
             ' On OK the margins and orientation are saved to settings. On Cancel the document goes
             ' back to the stored margins.
             If DiaResult = DialogResult.OK Then
+                ' Mono's dialog gives back the whole millimetres (or tenths of an inch) it shows, so
+                ' where it shows the margins as it was handed them the stored ones stay.
+                Dim unitShown As Printing.PrinterUnit = If(System.Globalization.RegionInfo.CurrentRegion.IsMetric, Printing.PrinterUnit.TenthsOfAMillimeter, Printing.PrinterUnit.Display)
+                If blnMonoDialog AndAlso Printing.PrinterUnitConvert.Convert(diaSetup.Document.DefaultPageSettings.Margins, Printing.PrinterUnit.ThousandthsOfAnInch, unitShown).Equals( _
+                        Printing.PrinterUnitConvert.Convert(_mainGALRORENRef.PrintOptionsSettings.InchMargins, Printing.PrinterUnit.ThousandthsOfAnInch, unitShown)) Then
+                    diaSetup.Document.DefaultPageSettings.Margins = _mainGALRORENRef.PrintOptionsSettings.InchMargins
+                End If
                 _mainGALRORENRef.PrintOptionsSettings.InchMargins = diaSetup.Document.DefaultPageSettings.Margins
                 If diaSetup.PageSettings.Landscape = True Then
                     _mainGALRORENRef.PrintOptionsSettings.PageOrientation = MEnums.ePAGE_ORIENTATION.LANDSCAPE

@@ -432,9 +432,11 @@ Partial Public Class frmMain
     Private Sub ZoomIn()
 
         Dim dZoom As Double
+        Dim dFitted As Double = FittedZoom()
 
         PrintPreviewCtrl.AutoZoom = False
         dZoom = PrintPreviewCtrl.Zoom
+        If dFitted > 0 Then dZoom = dFitted
         ' Each step multiplies the zoom by 1.25, e.g. 1.0 to 1.25 to 1.5625. There is no upper
         ' limit.
         dZoom = dZoom + dZoom / 4     ' increment zoom by 25%
@@ -445,9 +447,11 @@ Partial Public Class frmMain
     Private Sub ZoomOut()
 
         Dim dZoom As Double
+        Dim dFitted As Double = FittedZoom()
 
         PrintPreviewCtrl.AutoZoom = False
         dZoom = PrintPreviewCtrl.Zoom
+        If dFitted > 0 Then dZoom = dFitted
         ' Each step multiplies the zoom by 0.75, so zooming in then out does not return to the
         ' start: 1.0 goes to 1.25, then to 0.9375.
         dZoom = dZoom - dZoom / 4     ' decrement zoom by 25%
@@ -457,6 +461,21 @@ Partial Public Class frmMain
         PrintPreviewCtrl.Zoom = dZoom
 
     End Sub
+
+    ''' <summary>
+    ''' Mono's PrintPreviewControl keeps Zoom at its last set value (0 at first) while it fits the
+    ''' pages, so there this gives the zoom it fits them at: page images at the paper size in
+    ''' hundredths of an inch, 8 pixels apart, the height leaving room for one row more than shown.
+    ''' Elsewhere, or when the pages are not fitted, 0: Zoom itself is right.
+    ''' </summary>
+    Private Function FittedZoom() As Double
+
+        If Not PrintPreviewCtrl.AutoZoom OrElse Type.GetType("Mono.Runtime") Is Nothing Then Return 0
+        Dim szPaper As Printing.PaperSize = PrintPreviewCtrl.Document.DefaultPageSettings.PaperSize
+        Return Math.Min((PrintPreviewCtrl.ClientSize.Width - 8 * (PrintPreviewCtrl.Columns + 1)) / PrintPreviewCtrl.Columns / szPaper.Width, _
+                        (PrintPreviewCtrl.ClientSize.Height - 8 * (PrintPreviewCtrl.Rows + 2)) / (PrintPreviewCtrl.Rows + 1) / szPaper.Height)
+
+    End Function
 
     Private Sub SetZoomToFitViewer()
 
