@@ -28,11 +28,6 @@ Public Class PreviewViewTests
         Return frm
     End Function
 
-    Private Shared Sub Click(ByVal frm As CITSDRGPro.frmMain, ByVal pstrButton As String)
-        CType(MainFormMember(frm, pstrButton), ToolStripItem).PerformClick()
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Paper pixels the preview shows: the larger the pages are drawn, the more.</summary>
     Private Shared Function PaperShown(ByVal frm As CITSDRGPro.frmMain) As Integer
         Dim ctl As Control = CType(MainFormMember(frm, "PrintPreviewCtrl"), Control)

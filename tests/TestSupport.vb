@@ -109,6 +109,12 @@ Public Module TestHelpers
         Return CType(parent.Controls.Find(pstrName, True)(0), T)
     End Function
 
+    ''' <summary>Clicks a menu item or toolbar button of frmMain, as the user does, and lets it run.</summary>
+    Public Sub Click(ByVal frm As CITSDRGPro.frmMain, ByVal pstrItem As String)
+        CType(MainFormMember(frm, pstrItem), ToolStripItem).PerformClick()
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>A private part of frmMain: a field, or a WithEvents control (a property over a field).</summary>
     Public Function MainFormMember(ByVal frm As CITSDRGPro.frmMain, ByVal pstrName As String) As Object
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance

@@ -11,11 +11,6 @@ Public Class UiJobTests
 
     Private Const cKey As String = "Software\Polar\CITS GALROREN Pro"
 
-    Private Shared Sub Click(ByVal frm As CITSDRGPro.frmMain, ByVal pstrItem As String)
-        CType(MainFormMember(frm, pstrItem), ToolStripItem).PerformClick()
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Job 17: logging switched on from the menu writes the log into the folder Show opens.</summary>
     <Fact>
     Public Sub DebugLogging_ToggledOn_LogLandsInTheFolderShown()
