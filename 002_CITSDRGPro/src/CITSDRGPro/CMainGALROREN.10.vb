@@ -157,9 +157,9 @@ Partial Public Class CMainGALROREN
             ResultsDataRowCurrent.Item(1) = temprow.Result 'overall result
             ' Each CTest holds exactly one entry, so the depth is 1 and each board yields one
             ' table row. That keeps table rows aligned with OverallResultPerSerialArrlst, which
-            ' the statistics pass reads by position. A board with no tests gives depth 0 and no
-            ' row.
-            intResultsDepth = GetResultsArrayDepth(temprow)
+            ' the statistics pass reads by position. A board with no tests still gets one row,
+            ' with empty value cells.
+            intResultsDepth = Max(GetResultsArrayDepth(temprow), 1)
             intindexmin = 2
             'I added another for loop, looping through the results row and adding the first index value (count returned by GetResultsArrayDepth)
             'NOTE: Adding the board_serial vs temprow.IndexNumber to the 0 and 1 columns...
