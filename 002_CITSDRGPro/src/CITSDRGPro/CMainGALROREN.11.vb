@@ -22,70 +22,80 @@ Partial Public Class CMainGALROREN
 
         Const METHOD_NAME As String = "Process_CITS_DataValueRow_Open_GALROREN_Mode"
         Process_CITS_DataValueRow_Open_GALROREN_Mode = False
+        Static strLastUnrecognisedVersion As String = Nothing
         ' Determine the log data version, and call the appropriate procedure to process the data over each data row.
         Dim LogDataRowObj As New CCITS_DataLog_FieldValuesRow
         With LogDataRowObj
-            ' Versions are matched as exact strings with no trimming, so the version text must
-            ' equal one of these literals. A new format needs a branch here and a parser with its
-            ' own field layout.
-            If _citsData.CITS_DataLog_Version = "21.11" Then
-                Call Process_CITS_FieldValues_V21_11(LogDataRowObj, SplitArray)
+            Try
+                ' Versions are matched as exact strings with no trimming, so the version text must
+                ' equal one of these literals. A new format needs a branch here and a parser with its
+                ' own field layout.
+                If _citsData.CITS_DataLog_Version = "21.11" Then
+                    Call Process_CITS_FieldValues_V21_11(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "18.05" Then
-                Call Process_CITS_FieldValues_V18_05(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "18.05" Then
+                    Call Process_CITS_FieldValues_V18_05(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "17.10" Then
-                Call Process_CITS_FieldValues_V17_10(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "17.10" Then
+                    Call Process_CITS_FieldValues_V17_10(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "17.05" Then
-                Call Process_CITS_FieldValues_V17_05(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "17.05" Then
+                    Call Process_CITS_FieldValues_V17_05(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "15.01" Then
-                Call Process_CITS_FieldValues_V15_01(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "15.01" Then
+                    Call Process_CITS_FieldValues_V15_01(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "14.11" Then
-                Call Process_CITS_FieldValues_V14_11(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "14.11" Then
+                    Call Process_CITS_FieldValues_V14_11(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "2.00" Then
-                Call Process_CITS_FieldValues_V2_00(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "2.00" Then
+                    Call Process_CITS_FieldValues_V2_00(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.91" Or _citsData.CITS_DataLog_Version = "1.90" Then
-                Call Process_CITS_FieldValues_V1_90__V1_91(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.91" Or _citsData.CITS_DataLog_Version = "1.90" Then
+                    Call Process_CITS_FieldValues_V1_90__V1_91(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.80" Then
-                Call Process_CITS_FieldValues_V1_80(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.80" Then
+                    Call Process_CITS_FieldValues_V1_80(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.61" Then
-                Call Process_CITS_FieldValues_V1_61(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.61" Then
+                    Call Process_CITS_FieldValues_V1_61(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.60" Then
-                Call Process_CITS_FieldValues_V1_60(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.60" Then
+                    Call Process_CITS_FieldValues_V1_60(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.50" Then
-                Call Process_CITS_FieldValues_V1_50(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.50" Then
+                    Call Process_CITS_FieldValues_V1_50(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.40" Then
-                Call Process_CITS_FieldValues_V1_40(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.40" Then
+                    Call Process_CITS_FieldValues_V1_40(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.20" Then
-                Call Process_CITS_FieldValues_V1_20(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.20" Then
+                    Call Process_CITS_FieldValues_V1_20(LogDataRowObj, SplitArray)
 
-            ElseIf _citsData.CITS_DataLog_Version = "1.10" Then
-                Call Process_CITS_FieldValues_V1_10(LogDataRowObj, SplitArray)
+                ElseIf _citsData.CITS_DataLog_Version = "1.10" Then
+                    Call Process_CITS_FieldValues_V1_10(LogDataRowObj, SplitArray)
 
-            Else
-                ' This message appears once for every record. The row object is still added to the
-                ' collection below, with none of its fields set.
-                MsgBox("Log version not recognised")
-            End If
+                Else
+                    ' This message appears once for each unrecognised version text. The row object is
+                    ' not added to the collection, and the result stays False.
+                    If Not String.Equals(_citsData.CITS_DataLog_Version, strLastUnrecognisedVersion) Then
+                        strLastUnrecognisedVersion = _citsData.CITS_DataLog_Version
+                        MsgBox("Log version not recognised")
+                    End If
+                    Exit Function
+                End If
+            Catch ex As Exception
+                ' The parser has already shown and logged the exception; the row is not added.
+                Exit Function
+            End Try
             ' Add to the collection.
             _citsData.DataLog_ValuesRowColl.Add(LogDataRowObj)
         End With
 
 
-        ' The result is True whenever this line is reached. That includes an unrecognised version
-        ' and a record whose parser failed, because the parsers catch and report their own
-        ' exceptions instead of passing them up.
+        ' The result is True whenever this line is reached. An unrecognised version and a record
+        ' whose parser failed leave the function earlier with False, because the parsers report
+        ' their own exceptions and then pass them up.
         Process_CITS_DataValueRow_Open_GALROREN_Mode = True
 
 
@@ -104,8 +114,7 @@ Partial Public Class CMainGALROREN
         ByRef SplitArray() As String)
         AppendToDebugLogFile(Space(6) & System.Reflection.MethodBase.GetCurrentMethod().Name & "()", True)
         ' A short record raises an index error part way through the mapping. It is shown and
-        ' logged here and not rethrown. The row keeps the fields already assigned, in index order,
-        ' and the caller still adds it.
+        ' logged here and then rethrown, so the caller reports failure and does not add the row.
         Try
             Const METHOD_NAME = "Process_CITS_FieldValues_V1_10"
             Dim n_FieldOrder As Integer
@@ -177,7 +186,7 @@ Partial Public Class CMainGALROREN
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             ' Write to the ScriptFile
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, True)
-
+            Throw
         End Try
     End Sub
 
@@ -257,7 +266,7 @@ Partial Public Class CMainGALROREN
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             ' Write to the ScriptFile
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, True)
-
+            Throw
         End Try
     End Sub
 
@@ -340,7 +349,7 @@ Partial Public Class CMainGALROREN
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             ' Write to the ScriptFile
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, True)
-
+            Throw
         End Try
     End Sub
 

@@ -103,11 +103,11 @@ Partial Public Class CMainGALROREN
 
         Catch ex As Exception
             ' An IndexOutOfRangeException from a short line, or a NullReferenceException from a
-            ' Nothing element, ends up here. The row keeps every field set before the failure and
-            ' the rest are left unchanged. The sub then returns normally, so the caller carries on
-            ' with a partly filled row, and the user sees one message box per bad line.
+            ' Nothing element, ends up here. It is shown and logged, then passed up, so the caller
+            ' does not keep the partly filled row. The user sees one message box per bad line.
             MsgBox("An EXCEPTION occurred in " + Me.GetType.Name + "." + System.Reflection.MethodBase.GetCurrentMethod.Name + " = " + ex.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " + Me.GetType.Name + "." + System.Reflection.MethodBase.GetCurrentMethod.Name + " = " + ex.Message, True)
+            Throw
         End Try
 
     End Sub
@@ -213,10 +213,10 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(i).ToString)
 
         Catch ex As Exception
-            ' Same handling as V1.50. A failure leaves a partly filled row and is reported but not
-            ' rethrown.
+            ' Same handling as V1.50. A failure is reported and passed up.
             MsgBox("An EXCEPTION occurred in " + Me.GetType.Name + "." + System.Reflection.MethodBase.GetCurrentMethod.Name + " = " + ex.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " + Me.GetType.Name + "." + System.Reflection.MethodBase.GetCurrentMethod.Name + " = " + ex.Message, True)
+            Throw
         End Try
 
     End Sub
@@ -324,10 +324,10 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(i).ToString)
 
         Catch ex As Exception
-            ' Same handling as the other versions. A failure leaves a partly filled row and is
-            ' reported but not rethrown.
+            ' Same handling as the other versions. A failure is reported and passed up.
             MsgBox("An EXCEPTION occurred in " + Me.GetType.Name + "." + System.Reflection.MethodBase.GetCurrentMethod.Name + " = " + ex.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " + Me.GetType.Name + "." + System.Reflection.MethodBase.GetCurrentMethod.Name + " = " + ex.Message, True)
+            Throw
         End Try
 
     End Sub

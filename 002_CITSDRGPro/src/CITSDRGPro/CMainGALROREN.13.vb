@@ -162,13 +162,13 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(Index).ToString)
 
         Catch ex As Exception
-            ' Any failure is reported and then swallowed, not rethrown. The caller gets back a row
-            ' in which only the fields before the failing position were set, with no sign that
-            ' anything went wrong.
+            ' Any failure is reported and then passed up, so the caller does not keep a row in
+            ' which only the fields before the failing position were set.
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             ' MsgBox is modal, so this debug log line is written only after the operator dismisses
             ' the box.
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, True)
+            Throw
         End Try
 
     End Sub
@@ -320,10 +320,10 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(Index).ToString)
 
         Catch ex As Exception
-            ' As in the V1.80 routine, the error is shown and logged but not rethrown, and any
-            ' fields assigned before the failure stay in the row.
+            ' As in the V1.80 routine, the error is shown and logged, then passed up.
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message, True)
+            Throw
         End Try
     End Sub
 

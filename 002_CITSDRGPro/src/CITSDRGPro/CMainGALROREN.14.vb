@@ -254,6 +254,7 @@ Partial Public Class CMainGALROREN
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType().Name & "." & System.Reflection.MethodBase.GetCurrentMethod().Name & " = " & ex.Message(), True)
 
 
+            Throw
         End Try
 
     End Sub
@@ -498,13 +499,14 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(RowNum).ToString)
 
         Catch ex As Exception
-            ' MsgBox is modal, so each failing line shows its own warning. The exception is not
-            ' rethrown.
+            ' MsgBox is modal, so each failing line shows its own warning. The exception is then
+            ' passed up.
             MsgBox("An EXCEPTION occurred in " & Me.GetType().Name & "." & System.Reflection.MethodBase.GetCurrentMethod().Name & " = " & ex.Message(), MsgBoxStyle.Exclamation)
 
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType().Name & "." & System.Reflection.MethodBase.GetCurrentMethod().Name & " = " & ex.Message(), True)
 
 
+            Throw
         End Try
 
     End Sub

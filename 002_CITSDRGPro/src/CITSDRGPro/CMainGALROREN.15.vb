@@ -97,11 +97,11 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(i_Index).ToString)
         Catch ex As Exception
             ' A line with fewer than 66 values throws here and the rest of the fields are skipped.
-            ' Fields assigned before the failure stay in the row, and nothing is rethrown, so the
-            ' caller receives a partly filled row without any signal. The message box is modal and
-            ' appears once for each failing line.
+            ' The exception is passed up, so the caller does not keep the partly filled row. The
+            ' message box is modal and appears once for each failing line.
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodBase.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodBase.GetCurrentMethod.Name & " = " & ex.Message, True)
+            Throw
         End Try
     End Sub
 
@@ -207,10 +207,11 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(i_Index).ToString)
         Catch ex As Exception
             ' A line with fewer than 75 values, such as a V15_01 line with only 66, fails here
-            ' after positions 0 to 65 have already been stored. The row is then partly filled, and
-            ' no exception reaches the caller.
+            ' after positions 0 to 65 have already been stored. The exception is passed up, so the
+            ' caller does not keep the partly filled row.
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodBase.GetCurrentMethod.Name & " = " & ex.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodBase.GetCurrentMethod.Name & " = " & ex.Message, True)
+            Throw
         End Try
     End Sub
 

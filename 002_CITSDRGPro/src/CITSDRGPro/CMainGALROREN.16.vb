@@ -17,7 +17,7 @@ Partial Public Class CMainGALROREN
         ' per column. SplitArray must already hold the record's fields in column order, followed
         ' by the two control fields SPC1 and SPC2. Example: for a 76-element array, elements 0 to
         ' 73 go to the named columns, 74 goes to SPC1 and 75 goes to SPC2. Errors are reported
-        ' here and never reach the caller.
+        ' here and then passed up to the caller.
         Dim i, k As Integer
         ' The leading spaces indent this entry under its caller in the debug log.
         AppendToDebugLogFile("      Process_CITS_FieldValues_V17_10()", True)
@@ -292,13 +292,12 @@ Partial Public Class CMainGALROREN
 
 
         Catch ex As Exception
-            ' A failure part way through is not undone. Columns assigned before the failing index
-            ' keep their new values, and later ones, including SPC1 and SPC2, keep whatever the
-            ' row held before. Nothing is rethrown, so the caller carries on with the row as it
-            ' is. The message box blocks until it is dismissed, and only then is the error written
-            ' to the debug log.
+            ' A failure part way through is passed up, so the caller does not keep the partly
+            ' filled row. The message box blocks until it is dismissed, and only then is the error
+            ' written to the debug log.
             VB.MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message(), MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message(), True)
+            Throw
         End Try
 
     End Sub
@@ -580,10 +579,11 @@ Partial Public Class CMainGALROREN
 
 
         Catch ex As Exception
-            ' As in V17_10, a short or null field leaves the row partly filled. The error is shown
-            ' before it is logged, and the caller is not told.
+            ' As in V17_10, a short or null field ends the row. The error is shown before it is
+            ' logged, and then passed up.
             VB.MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message(), MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & ex.Message(), True)
+            Throw
         End Try
 
     End Sub

@@ -189,10 +189,11 @@ Partial Public Class CMainGALROREN
             CITS_LogDataRowObj.SPC2 = Trim(SplitArray(iClms).ToString)
 
         Catch Exc As Exception
-            ' A short line fails here with an index error. Members already set stay set, and the
-            ' sub returns normally, so the caller gets a partly filled row with no error raised.
+            ' A short line fails here with an index error. It is shown, logged and passed up, so
+            ' the caller does not keep the partly filled row.
             MsgBox("An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & Exc.Message, MsgBoxStyle.Exclamation)
             AppendToDebugLogFile("!!----> An EXCEPTION occurred in " & Me.GetType.Name & "." & System.Reflection.MethodInfo.GetCurrentMethod.Name & " = " & Exc.Message, True)
+            Throw
         End Try
     End Sub
 
