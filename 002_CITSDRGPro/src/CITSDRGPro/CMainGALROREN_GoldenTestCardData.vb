@@ -790,10 +790,15 @@ Partial Public Class CMainGALROREN
 
         Process_CITS_FieldValues_V1_10(values, SplitArray)
       Else
-        MsgBox("Log version not recognised")
+        Static strLastUnrecognisedVersion As String = Nothing
+        If _citsData.CITS_DataLog_Version <> strLastUnrecognisedVersion Then
+          strLastUnrecognisedVersion = _citsData.CITS_DataLog_Version
+          MsgBox("Log version not recognised")
+        End If
+        Return False
       End If
 
-      ' The row is added after whichever version branch ran.
+      ' The row is added after whichever recognised version branch ran.
       _citsData.DataLog_ValuesRowColl.Add(values)
 
       'continue processing data from the file
