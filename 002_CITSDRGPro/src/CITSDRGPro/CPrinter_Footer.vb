@@ -85,7 +85,9 @@ Public Class CPrinter_Footer
         ' bottom margin line.
         Bottom_Y = psngBottomMargin
 
-        pev.Graphics.DrawLine(New Pen(Color.Black, -1), psngLeftMargin, Bottom_Y, psngRightMargin, Bottom_Y)
+        Using penRule As New Pen(Color.Black, -1)
+            pev.Graphics.DrawLine(penRule, psngLeftMargin, Bottom_Y, psngRightMargin, Bottom_Y)
+        End Using
 
         ' The page number is drawn first, then the file name. Each resets the shared X/Y position
         ' from Bottom_Y before drawing.

@@ -1781,17 +1781,19 @@ Public Class CPrinter_ReportEngine
         pev.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         pev.Graphics.FillRectangle(brshFieldHeaderColor, _sngXPos, _sngYPos, _sngRightMargin - _sngLeftMargin, _sngDataLog_ColHeaderBlockHeight)
         pev.Graphics.SmoothingMode = Drawing2D.SmoothingMode.None
-        pev.Graphics.DrawRectangle(New Pen(Color.Black, -1), _sngXPos, _sngYPos, _sngRightMargin - _sngLeftMargin, _sngDataLog_ColHeaderBlockHeight)
+        Using penRule As New Pen(Color.Black, -1)
+            pev.Graphics.DrawRectangle(penRule, _sngXPos, _sngYPos, _sngRightMargin - _sngLeftMargin, _sngDataLog_ColHeaderBlockHeight)
 
-        'Now, draw vertical column separators
-        _sngYPos = _sngDataLog_ColHeaderBlockTop
-        'Now draw the vertical lines
-        For intPageLineIndex = 0 To UBound(_DataLogColHeaderSeparatorPos)
-            _sngXPos = _DataLogColHeaderSeparatorPos(intPageLineIndex)
-            pev.Graphics.SmoothingMode = Drawing2D.SmoothingMode.None
-            pev.Graphics.DrawLine(New Pen(Color.Black, -1), _sngXPos, _sngDataLog_ColHeaderBlockTop, _
-                                  _sngXPos, _sngDataLog_ColHeaderBlockBottom)
-        Next
+            'Now, draw vertical column separators
+            _sngYPos = _sngDataLog_ColHeaderBlockTop
+            'Now draw the vertical lines
+            For intPageLineIndex = 0 To UBound(_DataLogColHeaderSeparatorPos)
+                _sngXPos = _DataLogColHeaderSeparatorPos(intPageLineIndex)
+                pev.Graphics.SmoothingMode = Drawing2D.SmoothingMode.None
+                pev.Graphics.DrawLine(penRule, _sngXPos, _sngDataLog_ColHeaderBlockTop, _
+                                      _sngXPos, _sngDataLog_ColHeaderBlockBottom)
+            Next
+        End Using
         pev.Graphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         'Write text from bottom upwards
         For intHeaderFieldIndex = 0 To UBound(_DataLogColumnHeader_Name_And_Sizes_Array)
