@@ -133,11 +133,11 @@ Partial Public Class frmMain
 
 			'check if can open file passed from command line, if cls import file. else it is a cits galroren file, so open it
 			Dim strExtension_of_FirstArg As String = CStringAndBitmapTools.GetExtension(strCommandLineArg_First_FullPath)
-			' The comparison is exact, so only ".galroren" and ".clf" in that case are recognised. Any
+			' The comparison ignores case, so only ".galroren" and ".clf" in any case are recognised. Any
 			' other argument leaves blnImportFile False and is opened as a GALROREN file below.
-			If (strExtension_of_FirstArg = ".galroren") Then
+			If String.Equals(strExtension_of_FirstArg, ".galroren", StringComparison.OrdinalIgnoreCase) Then
 				blnImportFile = False
-			ElseIf (strExtension_of_FirstArg = ".clf") Then
+			ElseIf String.Equals(strExtension_of_FirstArg, ".clf", StringComparison.OrdinalIgnoreCase) Then
 				blnImportFile = True
 				' The popup's answer is taken here, before the form metrics and preview are set
 				' up, but it is acted on only at the end of Load.

@@ -24,7 +24,7 @@ Namespace My
         Private Sub MyApplication_StartupNextInstance(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.StartupNextInstanceEventArgs) Handles Me.StartupNextInstance
             If e.CommandLine.Count = 0 Then Return
             Dim frm As Global.CITSDRGPro.frmMain = CType(Me.MainForm, Global.CITSDRGPro.frmMain)
-            If Global.CommonCE.CStringAndBitmapTools.GetExtension(e.CommandLine(0)) = ".clf" Then
+            If LCase(Global.CommonCE.CStringAndBitmapTools.GetExtension(e.CommandLine(0))) = ".clf" Then
                 frm.ImportLogFile_ExternalEvent(e.CommandLine(0))
             Else
                 frm.OpenGALRORENFile_ExternalEvent(e.CommandLine(0))
