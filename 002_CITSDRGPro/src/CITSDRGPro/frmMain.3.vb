@@ -52,10 +52,10 @@ Partial Public Class frmMain
     Private Function DisplayImportFileDialog() As DialogResult
 
         _dlgOpenFile.DefaultExt = ".clf"                                    'Set the default filename extension when browsing for the log file
+        _dlgOpenFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
         _dlgOpenFile.InitialDirectory = _mainGALRORENRef.GeneralOptionsSettings.LastUsedDirectory
         _dlgOpenFile.CheckPathExists = True                                 'Dialog box displays a warning if the user specifies a directory that does not exist
         _dlgOpenFile.Filter = "CITS Data Log File (*.clf)|*.clf"            'Sets the current file name filter string, which determines the choices that appear in the "Files of type" box
-        _dlgOpenFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
         ' _dlgOpenFile is shared by the log import and the GALROREN open dialogs. Each caller resets
         ' the extension, filter and file name so no choice carries over from the other.
         _dlgOpenFile.FileName = ""                                          'Default Filename
@@ -186,8 +186,6 @@ Partial Public Class frmMain
             _mainGALRORENRef.CurrentOpen_GALROREN_FileName_FullPath = pstrFilename '' GALROREN File Name
             UpdateTitleBarText()
         Else                                                                    'Other format is selected
-            MsgBox("strEXT = " & strEXT)
-            MsgBox("Open_GALROREN_File_NoDialog")
             MsgBox(_locStringResource.GetString("FILE_EXT_NOT_VALID_GALROREN_FILE"))
         End If
 
@@ -199,11 +197,11 @@ Partial Public Class frmMain
     Private Function DisplayOpenFileDialog() As DialogResult
 
         _dlgOpenFile.DefaultExt = ".galroren"                'Set the default filename extension when browsing for the log file
+        _dlgOpenFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
         _dlgOpenFile.InitialDirectory = _mainGALRORENRef.GeneralOptionsSettings.LastUsedDirectory
         _dlgOpenFile.CheckPathExists = True             'Dialog box displays a warning if the user specifies a directory that does not exist
 
         _dlgOpenFile.Filter = "Datalog Report Generator Files(*.galroren)|*.galroren"     'Sets the current file name filter string, which determines the choices that appear in the "Files of type" box
-        _dlgOpenFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
         _dlgOpenFile.FileName = ""                      'Default Filename
         DisplayOpenFileDialog = _dlgOpenFile.ShowDialog()       'Display Dialog, and place into DialogResult the return code (OK or Cancel)
 
