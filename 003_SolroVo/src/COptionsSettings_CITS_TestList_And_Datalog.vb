@@ -68,6 +68,9 @@ Partial Public Class COptionsSettings_CITS_TestList_And_Datalog
         Init_Test_AvailableFieldsCollection_v1_80()
         Init_DataLog_AvailableFieldsCollection_v1_80()
 
+        Init_Test_AvailableFieldsCollection_v1_61()
+        Init_DataLog_AvailableFieldsCollection_v1_61()
+
         Init_Test_AvailableFieldsCollection_v1_60()
         Init_DataLog_AvailableFieldsCollection_v1_60()
 
