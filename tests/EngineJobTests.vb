@@ -192,6 +192,14 @@ Public Class EngineJobTests
             Assert.Empty(closer.Seen)
         End Using
         Assert.Equal(AllTables(engine), AllTables(other))
+
+        ' A record cut short is reported and left out of the tables.
+        File.AppendAllText(report, String.Join("|", File.ReadAllLines(clf)(2).Split("|"c).Take(20)) & Environment.NewLine)
+        Using closer As New DialogCloser()
+            other.Open_CITS_GALRORENFile(report)
+            Assert.Single(closer.Seen)
+        End Using
+        Assert.Equal(AllTables(engine), AllTables(other))
     End Sub
 
     ''' <summary>
@@ -271,6 +279,16 @@ Public Class EngineJobTests
         Assert.DoesNotContain(lines, Function(l) l.StartsWith("SN1|"))
         Assert.Contains(lines, Function(l) l.StartsWith("SN2|Fail|"))
         Assert.StartsWith("Average||56.10", lines.First(Function(l) l.StartsWith("Average|")).Replace(" ", ""))
+
+        ' SN3's block of entries holds none of its own tests: it keeps its row, so the failed SN4
+        ' after it is filtered by its own result.
+        ImportSeen(engine, CopyOfData("eng_unevenboards.clf"))
+        engine.ResultsOptionsSettings.ResultsFilter = CommonCE.MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS
+        engine.Generate_Results_DataTable()
+        pr.ExportResultsToTextFile(txt)
+        lines = File.ReadAllLines(txt)
+        Assert.Contains(lines, Function(l) l.StartsWith("SN3|Pass|"))
+        Assert.StartsWith("Average||50.20", lines.First(Function(l) l.StartsWith("Average|")).Replace(" ", ""))
     End Sub
 
     ''' <summary>A 21.11 log keeps every column: LPE Z1 (column 57) reaches the data-log table.</summary>
