@@ -59,7 +59,7 @@ Public Class CCITS_DataLog_FieldValuesRow
     Private _strLoss_Comp_Start As String = ""
     Private _strXTalk As String = ""
     Private _strValid_Cal As String = ""
-    Private _strInstrument As String = ""
+    Private _strInstrument_TDRType As String = ""
     Private _strCrosstalk_Limit As String = ""
     Private _strCrosstalk_Test As String = ""
     Private _strCoupon_Length As String = ""
@@ -498,14 +498,14 @@ Public Class CCITS_DataLog_FieldValuesRow
         End Set
     End Property
     ''' <summary>
-    ''' This property is backed by _strInstrument, which is field code 301, not by the serial field.
+    ''' This property is backed by _strInstrument_TDRType, which is field code 301, not by the serial field.
     ''' </summary>
     Public Property Instrument_TDRType() As String
         Get
-            Return _strInstrument
+            Return _strInstrument_TDRType
         End Get
         Set(ByVal Value As String)
-            _strInstrument = Value
+            _strInstrument_TDRType = Value
         End Set
     End Property
     Public Property Crosstalk_Limit() As String
@@ -890,7 +890,7 @@ Public Class CCITS_DataLog_FieldValuesRow
                 GetFieldValue_ByFieldID = _strValid_Cal
             ' Code 301 is the value exposed by the Instrument_TDRType property.
             Case 301
-                GetFieldValue_ByFieldID = _strInstrument
+                GetFieldValue_ByFieldID = _strInstrument_TDRType
             Case 302
                 GetFieldValue_ByFieldID = _strCrosstalk_Limit
             Case 303
@@ -1039,7 +1039,7 @@ Public Class CCITS_DataLog_FieldValuesRow
         ToString = ToString & _strLoss_Comp_Start.ToString & "|"
         ToString = ToString & _strXTalk.ToString & "|"
         ToString = ToString & _strValid_Cal.ToString & "|"
-        ToString = ToString & _strInstrument.ToString & "|"
+        ToString = ToString & _strInstrument_TDRType.ToString & "|"
         ToString = ToString & _strCrosstalk_Limit.ToString & "|"
         ToString = ToString & _strCrosstalk_Test.ToString & "|"
         ToString = ToString & _strCoupon_Length.ToString & "|"

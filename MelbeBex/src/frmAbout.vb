@@ -15,7 +15,7 @@ Public Class frmAbout
         New ResourceManager("MelbeBex.ResStrings", _myResources)
 
     Private ReadOnly _strApplicationTitle As String
-    Private ReadOnly _strExectutablePath As String
+    Private ReadOnly _strExecutablePath As String
     Private ReadOnly _strApplicationVersion As String
     Private ReadOnly _strPSecDLLVersion As String
     Private ReadOnly _strRegisteredTo As String
@@ -41,7 +41,7 @@ Public Class frmAbout
 
         _strApplicationVersion = My.Application.Info.Version.Major & "." & strBuildMinorValue & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
 
-        _strExectutablePath = CStringAndBitmapTools.GetFileName_And_Ext_Only(Application.ExecutablePath.ToString)
+        _strExecutablePath = CStringAndBitmapTools.GetFileName_And_Ext_Only(Application.ExecutablePath.ToString)
 
         _strPSecDLLVersion = "NA"
         _strRegisteredTo = "NA"
@@ -54,7 +54,7 @@ Public Class frmAbout
         ' captions in the designer.
         lblProductName.Text &= ": " & _strApplicationTitle
         lbProductVersion.Text &= ": " & _strApplicationVersion
-        lblExecutablePath.Text &= ": " & _strExectutablePath
+        lblExecutablePath.Text &= ": " & _strExecutablePath
         lblPSecVersion.Text &= ": " & _strPSecDLLVersion
         lblRegisteredTo.Text &= ": " & _strRegisteredTo
         lblLicenseEndDate.Text &= ": " & _strLicenseEndDate

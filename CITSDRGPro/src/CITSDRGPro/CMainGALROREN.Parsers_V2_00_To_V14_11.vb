@@ -32,7 +32,7 @@ Partial Public Class CMainGALROREN
             ' Any failure from here on is caught below. The caller is never told about it, and the
             ' row keeps whatever fields were assigned before the failure.
             Dim RowNumMax As Integer = Me._citsData.DataLog_FieldHeaderColl.Count
-            Dim RowNum As Integer = 0
+            Dim intLastColumn As Integer = 0
 
             ' If the stored version text can't be turned into a Version, this throws before any
             ' field is assigned. The row is then left exactly as the caller passed it in.
@@ -227,22 +227,22 @@ Partial Public Class CMainGALROREN
                         CITS_LogDataRowObj.LPEZ2 = Trim(SplitArray(loop1).ToString)
 
                 End Select
-                ' After the loop, RowNum is 59, the last column handled by the loop. The SPC reads
+                ' After the loop, intLastColumn is 59, the last column handled by the loop. The SPC reads
                 ' below count on that value.
-                RowNum = loop1
+                intLastColumn = loop1
             Next
 
 
             'These last two fields didn't always occur in the file.  Check of concatenated (previously read) rows to see.
             'In truth, see the Version processing  -- the following code may be obsolete
-            RowNum = RowNum + 1
+            intLastColumn = intLastColumn + 1
             ' 59 + 1 = 60. A line with only 60 columns throws here, after all 60 named fields are
             ' already set, so only SPC1 and SPC2 stay unassigned.
-            CITS_LogDataRowObj.SPC1 = Trim(SplitArray(RowNum).ToString)
+            CITS_LogDataRowObj.SPC1 = Trim(SplitArray(intLastColumn).ToString)
 
-            RowNum = RowNum + 1
+            intLastColumn = intLastColumn + 1
             ' 60 + 1 = 61, the last index this layout reads.
-            CITS_LogDataRowObj.SPC2 = Trim(SplitArray(RowNum).ToString)
+            CITS_LogDataRowObj.SPC2 = Trim(SplitArray(intLastColumn).ToString)
 
         Catch ex As Exception
             ' MsgBox is modal. Every failing line stops processing until the user dismisses its
@@ -274,7 +274,7 @@ Partial Public Class CMainGALROREN
             ' Any failure from here on is caught below. The caller is never told about it, and the
             ' row keeps whatever fields were assigned before the failure.
             Dim RowNumMax As Integer = Me._citsData.DataLog_FieldHeaderColl.Count
-            Dim RowNum As Integer = 0
+            Dim intLastColumn As Integer = 0
 
             ' If the stored version text can't be turned into a Version, this throws before any
             ' field is assigned.
@@ -484,19 +484,19 @@ Partial Public Class CMainGALROREN
 
 
                 End Select
-                ' After the loop, RowNum is 63. The SPC reads below start from that value.
-                RowNum = loop1
+                ' After the loop, intLastColumn is 63. The SPC reads below start from that value.
+                intLastColumn = loop1
             Next
 
 
             ' 63 + 1 = 64. This is four positions later than in V2.00 because of the added
             ' tolerance columns.
-            RowNum = RowNum + 1
-            CITS_LogDataRowObj.SPC1 = Trim(SplitArray(RowNum).ToString)
+            intLastColumn = intLastColumn + 1
+            CITS_LogDataRowObj.SPC1 = Trim(SplitArray(intLastColumn).ToString)
 
-            RowNum = RowNum + 1
+            intLastColumn = intLastColumn + 1
             ' 64 + 1 = 65, the last index this layout reads.
-            CITS_LogDataRowObj.SPC2 = Trim(SplitArray(RowNum).ToString)
+            CITS_LogDataRowObj.SPC2 = Trim(SplitArray(intLastColumn).ToString)
 
         Catch ex As Exception
             ' MsgBox is modal, so each failing line shows its own warning. The exception is then

@@ -56,8 +56,8 @@ Partial Public Class CMainGALROREN
 
     ' === DECLARATIONS ===
     Dim drNewRow As DataRow
-    Dim strBrd_Ser As String
-    Dim strPrevious_BSer As String
+    Dim strRowBoardSerial As String
+    Dim strFirstBoardSerial As String
 
     Dim CITS_DataLog_Ver As System.Version
 
@@ -94,8 +94,8 @@ Partial Public Class CMainGALROREN
     Next
 
 
-    strPrevious_BSer = ""
-    strBrd_Ser = ""
+    strFirstBoardSerial = ""
+    strRowBoardSerial = ""
     ' The version string is parsed before the row loop, so a string System.Version cannot read
     ' throws here, after the columns are already added. It needs two to four numeric parts;
     ' "17.05" becomes major 17, minor 5.
@@ -105,21 +105,21 @@ Partial Public Class CMainGALROREN
     For I = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
 
       ' The first row's serial is the reference for the whole pass.
-      If I = 0 Then strPrevious_BSer = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      If I = 0 Then strFirstBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
-      strBrd_Ser = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      strRowBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
       ' Reading stops at the first row with a different serial. Only the leading run of rows for
       ' the first board is used, and the test list is whatever tests that board has, in datalog
       ' order.
-      If strBrd_Ser <> strPrevious_BSer Then
+      If strRowBoardSerial <> strFirstBoardSerial Then
         Exit For        ' ==== Only Running this Sub to Get TestLst for First Board.
       End If
 
       ' ====================================
       ' === IF FIRST BOARD ADD ROWS TO DT ===
       ' ====================================
-      If strBrd_Ser = strPrevious_BSer Then
+      If strRowBoardSerial = strFirstBoardSerial Then
 
         ' Values are written by position, not by column name, so the field list for the current
         ' version must list its columns in exactly this order. This layout writes up to index 53,
@@ -199,7 +199,7 @@ Partial Public Class CMainGALROREN
         ' stored.
         _citsData.TestList_DataTable.Rows.Add(drNewRow)
 
-      End If    ' === END OF: "If strBrd_Ser = strPrevious_BSer Then" ===
+      End If    ' === END OF: "If strRowBoardSerial = strFirstBoardSerial Then" ===
 
     Next
 
@@ -220,8 +220,8 @@ Partial Public Class CMainGALROREN
 
     ' === DECLARATIONS ===
     Dim drNewRow As DataRow
-    Dim strBrd_Ser As String
-    Dim strPrevious_BSer As String
+    Dim strRowBoardSerial As String
+    Dim strFirstBoardSerial As String
 
     Dim CITS_DataLog_Ver As System.Version
 
@@ -257,27 +257,27 @@ Partial Public Class CMainGALROREN
     Next
 
 
-    strPrevious_BSer = ""
-    strBrd_Ser = ""
+    strFirstBoardSerial = ""
+    strRowBoardSerial = ""
     CITS_DataLog_Ver = New System.Version(_citsData.CITS_DataLog_Version)
 
     For I = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
 
       ' The first row's serial is the reference for the whole pass.
-      If I = 0 Then strPrevious_BSer = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      If I = 0 Then strFirstBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
-      strBrd_Ser = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      strRowBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
       ' Stops at the first change of serial, so only the leading run of rows for the first board
       ' is read.
-      If strBrd_Ser <> strPrevious_BSer Then
+      If strRowBoardSerial <> strFirstBoardSerial Then
         Exit For        ' ==== Only Running this Sub to Get TestLst for First Board.
       End If
 
       ' ====================================
       ' === IF FIRST BOARD ADD ROWS TO DT ===
       ' ====================================
-      If strBrd_Ser = strPrevious_BSer Then
+      If strRowBoardSerial = strFirstBoardSerial Then
 
         ' Written by position, up to index 53, so the current version's field list must follow
         ' this order and hold at least 54 entries.
@@ -353,7 +353,7 @@ Partial Public Class CMainGALROREN
 
         _citsData.TestList_DataTable.Rows.Add(drNewRow)
 
-      End If    ' === END OF: "If strBrd_Ser = strPrevious_BSer Then" ===
+      End If    ' === END OF: "If strRowBoardSerial = strFirstBoardSerial Then" ===
 
     Next
 
@@ -374,8 +374,8 @@ Partial Public Class CMainGALROREN
 
     ' === DECLARATIONS ===
     Dim drNewRow As DataRow
-    Dim strBrd_Ser As String
-    Dim strPrevious_BSer As String
+    Dim strRowBoardSerial As String
+    Dim strFirstBoardSerial As String
 
     Dim CITS_DataLog_Ver As System.Version
 
@@ -408,26 +408,26 @@ Partial Public Class CMainGALROREN
     Next
 
 
-    strPrevious_BSer = ""
-    strBrd_Ser = ""
+    strFirstBoardSerial = ""
+    strRowBoardSerial = ""
     CITS_DataLog_Ver = New System.Version(_citsData.CITS_DataLog_Version)
 
     For I = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
 
-      If I = 0 Then strPrevious_BSer = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      If I = 0 Then strFirstBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
-      strBrd_Ser = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      strRowBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
       ' Stops at the first change of serial, so only the leading run of rows for the first board
       ' is read.
-      If strBrd_Ser <> strPrevious_BSer Then
+      If strRowBoardSerial <> strFirstBoardSerial Then
         Exit For        ' ==== Only Running this Sub to Get TestLst for First Board.
       End If
 
       ' ====================================
       ' === IF FIRST BOARD ADD ROWS TO DT ===
       ' ====================================
-      If strBrd_Ser = strPrevious_BSer Then
+      If strRowBoardSerial = strFirstBoardSerial Then
 
         ' Written by position, up to index 55, so the field list order must match this mapping.
         drNewRow = _citsData.TestList_DataTable.NewRow
@@ -507,7 +507,7 @@ Partial Public Class CMainGALROREN
 
         _citsData.TestList_DataTable.Rows.Add(drNewRow)
 
-      End If    ' === END OF: "If strBrd_Ser = strPrevious_BSer Then" ===
+      End If    ' === END OF: "If strRowBoardSerial = strFirstBoardSerial Then" ===
 
     Next
 
@@ -528,8 +528,8 @@ Partial Public Class CMainGALROREN
 
     ' === DECLARATIONS ===
     Dim drNewRow As DataRow
-    Dim strBrd_Ser As String
-    Dim strPrevious_BSer As String
+    Dim strRowBoardSerial As String
+    Dim strFirstBoardSerial As String
 
     Dim CITS_DataLog_Ver As System.Version
 
@@ -563,26 +563,26 @@ Partial Public Class CMainGALROREN
     Next
 
 
-    strPrevious_BSer = ""
-    strBrd_Ser = ""
+    strFirstBoardSerial = ""
+    strRowBoardSerial = ""
     CITS_DataLog_Ver = New System.Version(_citsData.CITS_DataLog_Version)
 
     For I = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
 
-      If I = 0 Then strPrevious_BSer = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      If I = 0 Then strFirstBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
-      strBrd_Ser = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
+      strRowBoardSerial = CITS_Data.DataLog_ValuesRowColl.Item(I).Board_Serial
 
       ' Stops at the first change of serial, so only the leading run of rows for the first board
       ' is read.
-      If strBrd_Ser <> strPrevious_BSer Then
+      If strRowBoardSerial <> strFirstBoardSerial Then
         Exit For        ' ==== Only Running this Sub to Get TestLst for First Board.
       End If
 
       ' ====================================
       ' === IF FIRST BOARD ADD ROWS TO DT ===
       ' ====================================
-      If strBrd_Ser = strPrevious_BSer Then
+      If strRowBoardSerial = strFirstBoardSerial Then
 
         ' Written by position, so the 21.11 field list must name its columns in this shifted
         ' order.
@@ -662,7 +662,7 @@ Partial Public Class CMainGALROREN
 
         _citsData.TestList_DataTable.Rows.Add(drNewRow)
 
-      End If    ' === END OF: "If strBrd_Ser = strPrevious_BSer Then" ===
+      End If    ' === END OF: "If strRowBoardSerial = strFirstBoardSerial Then" ===
 
     Next
 

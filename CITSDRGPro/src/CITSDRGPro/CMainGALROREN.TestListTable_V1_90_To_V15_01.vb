@@ -17,8 +17,8 @@ Partial Public Class CMainGALROREN
         AppendToDebugLogFile("  Generate_TestList_DataTable_v1_90__v1_91()", True)
 
         Dim NewRow As DataRow
-        Dim Current_Board_Serial As String
-        Dim Previous_Board_Serial As String
+        Dim First_Board_Serial As String
+        Dim Row_Board_Serial As String
 
         Dim AvailableFields As ArrayList = New ArrayList
         ' The list returned here sets the column names and their order. Rows below are filled by
@@ -39,8 +39,8 @@ Partial Public Class CMainGALROREN
         Next
 
         '---- now, populate the rows ----
-        Current_Board_Serial = ""
-        Previous_Board_Serial = ""
+        First_Board_Serial = ""
+        Row_Board_Serial = ""
 
         ' New Version throws on Nothing or on a string that is not two to four dot-separated
         ' numbers; "1.90" parses as major 1, minor 90. A failure here leaves the columns added and
@@ -50,17 +50,17 @@ Partial Public Class CMainGALROREN
         ' An empty collection skips the loop and leaves a table with columns but no rows.
         For CITSRowIndex As Integer = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
             If CITSRowIndex = 0 Then
-                ' Current_Board_Serial stays fixed at row 0's serial, while Previous_Board_Serial
+                ' First_Board_Serial stays fixed at row 0's serial, while Row_Board_Serial
                 ' holds the serial of the row being read.
-                Current_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+                First_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
             End If
-            Previous_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+            Row_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
             ' The loop stops at the first row from another board, so only the leading run of the
             ' first board's rows is listed. Rows of that board that come after another board are
             ' never read. For example, serials A, A, B, A give two rows.
-            If Previous_Board_Serial <> Current_Board_Serial Then
+            If Row_Board_Serial <> First_Board_Serial Then
                 Exit For
-            ElseIf Previous_Board_Serial = Current_Board_Serial Then
+            ElseIf Row_Board_Serial = First_Board_Serial Then
                 ' This branch is the exact complement of the If above, so every row before the
                 ' break is added.
                 NewRow = _citsData.TestList_DataTable.NewRow
@@ -132,8 +132,8 @@ Partial Public Class CMainGALROREN
         AppendToDebugLogFile("  Generate_TestList_DataTable_v2_00()", True)
 
         Dim NewRow As DataRow
-        Dim Current_Board_Serial As String
-        Dim Previous_Board_Serial As String
+        Dim First_Board_Serial As String
+        Dim Row_Board_Serial As String
 
         Dim AvailableFields As ArrayList = New ArrayList
         ' The list must hold at least 41 entries, in the order used below.
@@ -147,19 +147,19 @@ Partial Public Class CMainGALROREN
         Next
 
         '---- now, populate the rows ----
-        Current_Board_Serial = ""
-        Previous_Board_Serial = ""
+        First_Board_Serial = ""
+        Row_Board_Serial = ""
 
         Dim TestCitsDataLogVersion As Version = New Version(_citsData.CITS_DataLog_Version)
 
         For CITSRowIndex As Integer = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
             If CITSRowIndex = 0 Then
-                Current_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+                First_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
             End If
-            Previous_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
-            If Previous_Board_Serial <> Current_Board_Serial Then
+            Row_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+            If Row_Board_Serial <> First_Board_Serial Then
                 Exit For
-            ElseIf Previous_Board_Serial = Current_Board_Serial Then
+            ElseIf Row_Board_Serial = First_Board_Serial Then
                 NewRow = _citsData.TestList_DataTable.NewRow
                 NewRow.Item(0) = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Description
                 NewRow.Item(1) = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Nominal_Ohms
@@ -231,8 +231,8 @@ Partial Public Class CMainGALROREN
         AppendToDebugLogFile("  Generate_TestList_DataTable_v14_11()", True)
 
         Dim NewRow As DataRow
-        Dim Current_Board_Serial As String
-        Dim Previous_Board_Serial As String
+        Dim First_Board_Serial As String
+        Dim Row_Board_Serial As String
 
         Dim AvailableFields As ArrayList = New ArrayList
         ' The list must hold at least 45 entries, in the order used below.
@@ -246,19 +246,19 @@ Partial Public Class CMainGALROREN
         Next
 
         '---- now, populate the rows ----
-        Current_Board_Serial = ""
-        Previous_Board_Serial = ""
+        First_Board_Serial = ""
+        Row_Board_Serial = ""
 
         Dim TestCitsDataLogVersion As Version = New Version(_citsData.CITS_DataLog_Version)
 
         For CITSRowIndex As Integer = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
             If CITSRowIndex = 0 Then
-                Current_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+                First_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
             End If
-            Previous_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
-            If Previous_Board_Serial <> Current_Board_Serial Then
+            Row_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+            If Row_Board_Serial <> First_Board_Serial Then
                 Exit For
-            ElseIf Previous_Board_Serial = Current_Board_Serial Then
+            ElseIf Row_Board_Serial = First_Board_Serial Then
                 NewRow = _citsData.TestList_DataTable.NewRow
                 NewRow.Item(0) = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Description
                 NewRow.Item(1) = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Nominal_Ohms
@@ -332,8 +332,8 @@ Partial Public Class CMainGALROREN
         AppendToDebugLogFile("  Generate_TestList_DataTable_v15_01()", True)
 
         Dim NewRow As DataRow
-        Dim Current_Board_Serial As String
-        Dim Previous_Board_Serial As String
+        Dim First_Board_Serial As String
+        Dim Row_Board_Serial As String
 
         Dim AvailableFields As ArrayList = New ArrayList
         ' The list must hold at least 45 entries, in the order used below.
@@ -347,19 +347,19 @@ Partial Public Class CMainGALROREN
         Next
 
         '---- now, populate the rows ----
-        Current_Board_Serial = ""
-        Previous_Board_Serial = ""
+        First_Board_Serial = ""
+        Row_Board_Serial = ""
 
         Dim TestCitsDataLogVersion As Version = New Version(_citsData.CITS_DataLog_Version)
 
         For CITSRowIndex As Integer = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
             If CITSRowIndex = 0 Then
-                Current_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+                First_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
             End If
-            Previous_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
-            If Previous_Board_Serial <> Current_Board_Serial Then
+            Row_Board_Serial = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Board_Serial
+            If Row_Board_Serial <> First_Board_Serial Then
                 Exit For
-            ElseIf Previous_Board_Serial = Current_Board_Serial Then
+            ElseIf Row_Board_Serial = First_Board_Serial Then
                 NewRow = _citsData.TestList_DataTable.NewRow
                 NewRow.Item(0) = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Description
                 NewRow.Item(1) = CITS_Data.DataLog_ValuesRowColl.Item(CITSRowIndex).Nominal_Ohms

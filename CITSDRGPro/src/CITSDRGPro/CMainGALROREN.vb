@@ -199,7 +199,7 @@ Partial Public Class CMainGALROREN
         _citsData.DataLog_DataTable.Columns.Clear()
         Dim fs As FileStream
         Dim sr As StreamReader
-        Dim strArrSplit_Tab() As String
+        Dim strArrFields() As String
         'LOAD THE RAW FILE DATA & ADD EACH LINE AS ITEM TO THE IMPORT LIST
         Try
             'OPEN THE FILE FOR READING INTO THE CITS_RawDataList ARRAYLIST
@@ -241,12 +241,12 @@ Partial Public Class CMainGALROREN
                 '********SUPERVISOR OPEN MODE********************************************
                 'LOGIC:
                 '1) SPLIT LINE BY TABS
-                strArrSplit_Tab = SplitDataLine(strLine)
+                strArrFields = SplitDataLine(strLine)
                 'INSERT ALL THREE DECISIONS IN ORDER !!!!
                 '2) IF FIRST ITEM = VERSION= Index, THEN READ AND INIT THE CITS_DataLog_Version
-                If Trim(strArrSplit_Tab(0).ToString) = "Version" Then
+                If Trim(strArrFields(0).ToString) = "Version" Then
                     'Create the field header collectionsssss to be ready for data row values
-                    Process_CITS_Version_HeaderRow(strArrSplit_Tab)
+                    Process_CITS_Version_HeaderRow(strArrFields)
 
                     'BASED ON NEW INFO JUST PROCESSED, INIT THE CITS DATALOG FIELD HEADER COLLECTION
                     'CONTEXT : BASED ON CITS_DataLog_Version info just processed from previous lines,
@@ -291,15 +291,15 @@ Partial Public Class CMainGALROREN
                             Return
                     End Select
                     AppendToDebugLogFile("  **CITS DataLog File Version: " + _citsData.CITS_DataLog_Version, True)
-                ElseIf Trim(strArrSplit_Tab(0).ToString) = "Index" Then
+                ElseIf Trim(strArrFields(0).ToString) = "Index" Then
                     'Process the Field Names Header Row & Add to CITS_FieldsHeader_ArrayLst
-                    Process_CITS_Field_Header_Names(strArrSplit_Tab)
+                    Process_CITS_Field_Header_Names(strArrFields)
                 Else
                     ' Unlike Import_CITS_LogFile, this path does not compare a row's field count
                     ' with the header collection before handing the row on.
                     Dim blnDataRowAdded As Boolean
                     '3) IF FIRST ITEM = INT, THEN GET VERSION AND PROCESS FIELD DATA BY VERSION
-                    blnDataRowAdded = Process_CITS_DataValueRow_Open_GALROREN_Mode(strArrSplit_Tab)
+                    blnDataRowAdded = Process_CITS_DataValueRow_Open_GALROREN_Mode(strArrFields)
                     If blnDataRowAdded = True Then
                         'If new data is added in a given read pass, then increment # of data rows re-read
                         intLinesRead_WithNewDataAdded += 1
@@ -408,7 +408,7 @@ Partial Public Class CMainGALROREN
 
         Dim fs As FileStream
         Dim sr As StreamReader
-        Dim strArrSplit_Tab() As String
+        Dim strArrFields() As String
         'LOAD THE RAW FILE DATA & ADD EACH LINE AS ITEM TO THE IMPORT LIST
         Try
             'OPEN THE FILE FOR READING INTO THE CITS_RawDataList ARRAYLIST
@@ -444,12 +444,12 @@ Partial Public Class CMainGALROREN
                 '********REQUEST SINGLE TEST MODE********************************************
                 'LOGIC:
                 '1) SPLIT LINE BY TABS
-                strArrSplit_Tab = SplitDataLine(strLine)
+                strArrFields = SplitDataLine(strLine)
                 'INSERT ALL THREE DECISIONS IN ORDER !!!!
                 '2) IF FIRST ITEM = VERSION= Index, THEN READ AND INIT THE CITS_DataLog_Version
-                If Trim(strArrSplit_Tab(0).ToString) = "Version" Then
+                If Trim(strArrFields(0).ToString) = "Version" Then
                     'Create the field header collectionsssss to be ready for data row values
-                    Process_CITS_Version_HeaderRow(strArrSplit_Tab)
+                    Process_CITS_Version_HeaderRow(strArrFields)
 
                     'BASED ON NEW INFO JUST PROCESSED, INIT THE CITS DATALOG FIELD HEADER COLLECTION
                     'CONTEXT : BASED ON CITS_DataLog_Version info just processed from previous lines,
@@ -484,9 +484,9 @@ Partial Public Class CMainGALROREN
                             Return
                     End Select
                     AppendToDebugLogFile("  **CITS DataLog File Version: " + _citsData.CITS_DataLog_Version, True)
-                ElseIf Trim(strArrSplit_Tab(0).ToString) = "Index" Then
+                ElseIf Trim(strArrFields(0).ToString) = "Index" Then
                     'Process the Field Names Header Row & Add to CITS_FieldsHeader_ArrayLst
-                    Process_CITS_Field_Header_Names(strArrSplit_Tab)
+                    Process_CITS_Field_Header_Names(strArrFields)
                 Else
                     Dim strTemp As String
                     Dim strVersionCalc As String
@@ -494,15 +494,15 @@ Partial Public Class CMainGALROREN
                     ' collection holds; with 40 header entries, a row needs 39 tab-separated
                     ' fields. Data rows are expected only after a Version row has rebuilt that
                     ' collection, since it was emptied above.
-                    If strArrSplit_Tab.Length <> _citsData.DataLog_FieldHeaderColl.Count - 1 Then
+                    If strArrFields.Length <> _citsData.DataLog_FieldHeaderColl.Count - 1 Then
                         strTemp = ""
                         ' The suggested version is derived only from the field count and is used
                         ' only in the message text.
-                        strVersionCalc = CommonCE.MConstants.CheckPossibleVersion(strArrSplit_Tab.Length)
+                        strVersionCalc = CommonCE.MConstants.CheckPossibleVersion(strArrFields.Length)
                         strTemp += _locStringResource.GetString("FILE_DATA_FIELD_MISMATCH") + vbCrLf + vbCrLf
                         strTemp += _locStringResource.GetString("DATALOG_VERSION") & " : " & _citsData.CITS_DataLog_Version & vbCrLf
                         strTemp += _locStringResource.GetString("DATALOG_FIELDS_EXPECTED") & " : " & CStr(_citsData.DataLog_FieldHeaderColl.Count - 1) & vbCrLf
-                        strTemp += _locStringResource.GetString("DATALOG_FIELDS_FOUND") & " : " & CStr(strArrSplit_Tab.Length) & vbCrLf & vbCrLf
+                        strTemp += _locStringResource.GetString("DATALOG_FIELDS_FOUND") & " : " & CStr(strArrFields.Length) & vbCrLf & vbCrLf
                         strTemp += _locStringResource.GetString("DATALOG_LIKELY_VERSION") & " " & strVersionCalc & vbCrLf & vbCrLf
                         strTemp += _locStringResource.GetString("DATALOG_MISMATCH_FIX") + vbCrLf + vbCrLf
                         strTemp += _locStringResource.GetString("DATALOG_FILE_PATH") & " : " & pstrFilePath
@@ -516,7 +516,7 @@ Partial Public Class CMainGALROREN
                     End If
                     Dim blnDataRowAdded As Boolean
                     '3) IF FIRST ITEM = INT, THEN GET VERSION AND PROCESS FIELD DATA BY VERSION
-                    blnDataRowAdded = Process_CITS_DataValueRow_Import_CLF_Mode(strArrSplit_Tab)
+                    blnDataRowAdded = Process_CITS_DataValueRow_Import_CLF_Mode(strArrFields)
                     If blnDataRowAdded = True Then
                         'If new data is added in a given read pass, then increment # of data rows re-read
                         intLinesRead_WithNewDataAdded += 1

@@ -266,8 +266,8 @@ Partial Public Class CMainGALROREN
   Private Function BuildTestInfoArrayList() As ArrayList
 
     Dim TestInfoArrlst As ArrayList = New ArrayList()
-    Dim BSN As String = ""
-    Dim LastBSN As String = ""
+    Dim FirstBSN As String = ""
+    Dim RowBSN As String = ""
     Dim Layer As String = ""
     Dim Average As String = ""
     Dim Nominal As String = ""
@@ -277,16 +277,16 @@ Partial Public Class CMainGALROREN
     For i = 0 To CITS_Data.DataLog_ValuesRowColl.Count - 1
 
       If i = 0 Then
-        BSN = CITS_Data.DataLog_ValuesRowColl.Item(i).Board_Serial
+        FirstBSN = CITS_Data.DataLog_ValuesRowColl.Item(i).Board_Serial
       End If
-      LastBSN = CITS_Data.DataLog_ValuesRowColl.Item(i).Board_Serial
+      RowBSN = CITS_Data.DataLog_ValuesRowColl.Item(i).Board_Serial
       Layer = CITS_Data.DataLog_ValuesRowColl.Item(i).Layer
       Average = CITS_Data.DataLog_ValuesRowColl.Item(i).Average
       Nominal = CITS_Data.DataLog_ValuesRowColl.Item(i).Nominal_Ohms
       TolPlus = CITS_Data.DataLog_ValuesRowColl.Item(i).Tol_Plus
       TolMinus = CITS_Data.DataLog_ValuesRowColl.Item(i).Tol_Minus
 
-      If LastBSN = BSN Then
+      If RowBSN = FirstBSN Then
         Dim Info As CommonCE.MStructs.UDTTestInfo
         ' The test number is the 1-based row position within the first board.
         Info._strTestNumber = CStr(i + 1)
@@ -655,58 +655,58 @@ Partial Public Class CMainGALROREN
 
   Private Function Process_CITS_DataValueRow_Import_CLF_Mode(ByVal SplitArray As String()) As Boolean
     AppendToDebugLogFile("  Process_CITS_DataValueRow_Import_CLF_Mode()", True)
-    Dim BoardIsBadData As Boolean = False
-    Dim pbolImportData As Boolean = False
+    Dim blnRowAdded As Boolean = False
+    Dim blnImportRow As Boolean = False
 
     'check if only new data of current session needs to be imported
     If Me.ImportOptionsSettings.Import_CurrentSessionReadOnlyNewData = True Then
 
       ' Stays "0" when the version is not recognised, which is not "0001", so such a row is
       ' imported.
-      Dim tmp_SessionCounter_EstimateValue As String = CStr(0)
+      Dim strReadMarker As String = CStr(0)
 
       'if data is from the current session and importing of current session data is disabled: skip this board's info
       If _citsData.CITS_DataLog_Version = "21.11" Then
         ' The session counter sits in a different column for each log version. The row must have
         ' more columns than that index. A new version needs an entry here and in the parser ladder
         ' below.
-        tmp_SessionCounter_EstimateValue = SplitArray(67).ToString
+        strReadMarker = SplitArray(67).ToString
       ElseIf _citsData.CITS_DataLog_Version = "18.05" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(76).ToString
+        strReadMarker = SplitArray(76).ToString
       ElseIf _citsData.CITS_DataLog_Version = "17.10" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(74).ToString
+        strReadMarker = SplitArray(74).ToString
       ElseIf _citsData.CITS_DataLog_Version = "17.05" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(73).ToString
+        strReadMarker = SplitArray(73).ToString
       ElseIf _citsData.CITS_DataLog_Version = "15.01" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(64).ToString
+        strReadMarker = SplitArray(64).ToString
       ElseIf _citsData.CITS_DataLog_Version = "14.11" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(64).ToString
+        strReadMarker = SplitArray(64).ToString
       ElseIf _citsData.CITS_DataLog_Version = "2.00" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(60).ToString
+        strReadMarker = SplitArray(60).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.91" Or _citsData.CITS_DataLog_Version = "1.90" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(55).ToString
+        strReadMarker = SplitArray(55).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.80" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(53).ToString
+        strReadMarker = SplitArray(53).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.61" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(51).ToString
+        strReadMarker = SplitArray(51).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.60" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(49).ToString
+        strReadMarker = SplitArray(49).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.50" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(48).ToString
+        strReadMarker = SplitArray(48).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.40" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(47).ToString
+        strReadMarker = SplitArray(47).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.20" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(44).ToString
+        strReadMarker = SplitArray(44).ToString
       ElseIf _citsData.CITS_DataLog_Version = "1.10" Then
-        tmp_SessionCounter_EstimateValue = SplitArray(39).ToString
+        strReadMarker = SplitArray(39).ToString
       Else
         MsgBox("Log version not recognised")
       End If
 
       ' An empty counter becomes "0000" and is imported. Only the exact text "0001" skips the row,
       ' so "1" or " 0001" is imported.
-      If String.IsNullOrEmpty(tmp_SessionCounter_EstimateValue) Then
-        tmp_SessionCounter_EstimateValue = "0000"
+      If String.IsNullOrEmpty(strReadMarker) Then
+        strReadMarker = "0000"
       End If
 
       'The DIFF file is created every time CITSroot is opened and if you have normally two sessions operating at the same time (because they share the same CITS-data)
@@ -714,19 +714,19 @@ Partial Public Class CMainGALROREN
       'So, this is a hack to skip reading data from previous sessions from the DIFF file: only read the new boards tested during the actual session with 'Serial file read out
 
 
-      If tmp_SessionCounter_EstimateValue = "0001" Then
+      If strReadMarker = "0001" Then
         'skip reading this board's info
-        pbolImportData = False
+        blnImportRow = False
       Else
         'read this board's info from the ClF files
-        pbolImportData = True
+        blnImportRow = True
       End If
 
     Else
-      pbolImportData = True
+      blnImportRow = True
     End If
 
-    If pbolImportData = True Then
+    If blnImportRow = True Then
 
       Dim values As CCITS_DataLog_FieldValuesRow = New CCITS_DataLog_FieldValuesRow()
       ' Uses the same version strings as the counter ladder above. Versions "1.90" and "1.91"
@@ -802,13 +802,13 @@ Partial Public Class CMainGALROREN
       _citsData.DataLog_ValuesRowColl.Add(values)
 
       'continue processing data from the file
-      BoardIsBadData = True
+      blnRowAdded = True
 
     End If
 
     ' Returns True only when a row was added to DataLog_ValuesRowColl, and False when the session
     ' filter skipped it.
-    Return BoardIsBadData
+    Return blnRowAdded
 
   End Function
 

@@ -888,7 +888,7 @@ Public Class CPrinter_ReportEngine
         Dim intHeadingHeight As Single = pev.Graphics.MeasureString("AbCDeFG", _mainGALRORENRef.SummaryOptionsSettings.Font_Heading).Height
 
         Dim sngSecondColLabelsWidth As Single
-        Dim SecondColumnLabelArrayList As ArrayList
+        Dim FirstColumnLabelArrayList As ArrayList
         Dim sngFirstColumnWidth As Single
         'Declare all content variables
         Dim strBoardsLoggedContent As String
@@ -904,12 +904,12 @@ Public Class CPrinter_ReportEngine
         'second column X posistion = _sngXPos +  sngFirstColumnWidth
 
         'Getting first column label width for right justification
-        SecondColumnLabelArrayList = New ArrayList
-        SecondColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_LOGGED"))
-        SecondColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_PASSED"))
-        SecondColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_FAILED"))
-        SecondColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_UNTESTED"))
-        sngFirstColumnWidth = GetLongestString(SecondColumnLabelArrayList, _mainGALRORENRef.SummaryOptionsSettings.Font_Content, pev)
+        FirstColumnLabelArrayList = New ArrayList
+        FirstColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_LOGGED"))
+        FirstColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_PASSED"))
+        FirstColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_FAILED"))
+        FirstColumnLabelArrayList.Add(_locStringResource.GetString("SUMMARY_BOARDS_UNTESTED"))
+        sngFirstColumnWidth = GetLongestString(FirstColumnLabelArrayList, _mainGALRORENRef.SummaryOptionsSettings.Font_Content, pev)
         strBoardsLoggedContent = ""
         strBoardsPassedContent = ""
         strBoardsFailedContent = ""
@@ -1441,7 +1441,7 @@ Public Class CPrinter_ReportEngine
         Dim intFieldLoopIndex As Integer
         Dim sngRowHeight As Single
         Dim intMaxNumLines As Integer
-        Dim boolDataRowWithinInBottomMarginBounds As Boolean
+        Dim boolDataRowCrossesBottomMargin As Boolean
 
         ' Rows start 1% of the printable height below the header block. For example, 1000 units
         ' high gives a 10 unit gap.
@@ -1460,9 +1460,9 @@ Public Class CPrinter_ReportEngine
         ' footer must already be built for this page.
         For intRowLoopIndex = 0 To _mainGALRORENRef.CITS_Data.TestList_DataTable.Rows.Count - 1
             'Check if DataRow fits within page bounds
-            boolDataRowWithinInBottomMarginBounds = DataRow_MarginCollision(_sngBottomMargin - _sngFooterTopOffset - (_Footer.Height), sngTotalDataRowHeight)
+            boolDataRowCrossesBottomMargin = DataRow_MarginCollision(_sngBottomMargin - _sngFooterTopOffset - (_Footer.Height), sngTotalDataRowHeight)
             'If any row does not fit within Bottomsmargin bounds, then get out of the loop and return
-            If boolDataRowWithinInBottomMarginBounds = True Then
+            If boolDataRowCrossesBottomMargin = True Then
                 ' On overflow, the current row index is stored and printing stops. Print_All_Data
                 ' then skips the later sections, so HasMorePages stays true.
                 pev.HasMorePages = True
@@ -1478,7 +1478,7 @@ Public Class CPrinter_ReportEngine
             End If
 
             'Only print data when within bounds, else resume at the next page and interrupt the loop
-            If boolDataRowWithinInBottomMarginBounds = False Then
+            If boolDataRowCrossesBottomMargin = False Then
                 dtrInstructionsRow = _mainGALRORENRef.CITS_Data.TestList_DataTable.Rows(intRowLoopIndex)
                 'Print columns in "typical" Instructions row
                 arlTestList_SelectedFields = _mainGALRORENRef.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion()
@@ -1526,7 +1526,7 @@ Public Class CPrinter_ReportEngine
                     ' Only printing the table's last row completes the section.
                     _blnTestList_PrintCompleted = True
                 End If
-            End If      'boolDataRowWithinInBottomMarginBounds = False Then
+            End If      'boolDataRowCrossesBottomMargin = False Then
         Next
     End Sub
     ''' <summary>
@@ -1831,7 +1831,7 @@ Public Class CPrinter_ReportEngine
         Dim intFieldLoopIndex As Integer
         Dim sngRowHeight As Single
         Dim intMaxNumLines As Integer
-        Dim boolDataRowWithinInBottomMarginBounds As Boolean
+        Dim boolDataRowCrossesBottomMargin As Boolean
         Dim strOverAllResult As String
         Dim strBoardSerial As String
         Dim blnPrintCurrentRow As Boolean
@@ -1849,9 +1849,9 @@ Public Class CPrinter_ReportEngine
 
         For intRowLoopIndex = 0 To _mainGALRORENRef.CITS_Data.DataLog_DataTable.Rows.Count - 1
             'Check if DataRow fits within page bounds
-            boolDataRowWithinInBottomMarginBounds = DataRow_MarginCollision(_sngBottomMargin - _sngFooterTopOffset - (_Footer.Height), sngTotalDataRowHeight)
+            boolDataRowCrossesBottomMargin = DataRow_MarginCollision(_sngBottomMargin - _sngFooterTopOffset - (_Footer.Height), sngTotalDataRowHeight)
             'If any row does not fit within Bottomsmargin bounds, then get out of the loop and return
-            If boolDataRowWithinInBottomMarginBounds = True Then
+            If boolDataRowCrossesBottomMargin = True Then
                 pev.HasMorePages = True
                 _intDataLogRowIndexToResumeFrom = intRowLoopIndex
                 Exit For
@@ -2039,7 +2039,7 @@ Public Class CPrinter_ReportEngine
     Private Sub Process_DataLog_MinColHeaderSeparatorPos(ByRef pev As System.Drawing.Printing.PrintPageEventArgs)
         'Adjust fonts later to fit
         Try
-            Dim intCurrentSspare As Single
+            Dim sngCurrentSeparPos As Single
             Dim sngMaxNamedColWidth, sngMaxDataColWidth As Single
             Dim intTotalColWidth As Single
             Dim sngMaxPossiblePageWidth As Single
@@ -2056,7 +2056,7 @@ Public Class CPrinter_ReportEngine
 
             ReDim _DataLogColHeaderSeparatorPos(UBound(_DataLogColumnHeader_Name_And_Sizes_Array) + 1)
             'Find max column width
-            intCurrentSspare = 0
+            sngCurrentSeparPos = 0
             'Get max possible page width
             sngMaxPossiblePageWidth = _sngLeftMargin + (_sngRightMargin - _sngLeftMargin)
             blnColumnOverShootsRightPageMargin = False
@@ -2090,7 +2090,7 @@ Public Class CPrinter_ReportEngine
                 End If
 
                 'Set _DataLogColHeaderSeparatorPos for the ahead column (its right side)
-                _DataLogColHeaderSeparatorPos(intColumnSizeIndex + 1) = _DataLogColHeaderSeparatorPos(0) + intCurrentSspare + intTotalColWidth + _sngColumnHeaderCellPadding * 2
+                _DataLogColHeaderSeparatorPos(intColumnSizeIndex + 1) = _DataLogColHeaderSeparatorPos(0) + sngCurrentSeparPos + intTotalColWidth + _sngColumnHeaderCellPadding * 2
 
                 'Save values if page crash occurs
                 If blnColumnOverShootsRightPageMargin = False AndAlso _DataLogColHeaderSeparatorPos(intColumnSizeIndex + 1) > _sngRightMargin Then
@@ -2098,11 +2098,11 @@ Public Class CPrinter_ReportEngine
                     intColumnIndexAtCrash = intColumnSizeIndex    'This is the column header array index
                     strSelectedDatalogColumnFieldName_AtCrash = _DataLogColumnHeader_Name_And_Sizes_Array(intColumnIndexAtCrash - 1).FullText
                 End If
-                intCurrentSspare += _DataLogColHeaderSeparatorPos(intColumnSizeIndex + 1) - _DataLogColHeaderSeparatorPos(intColumnSizeIndex)
+                sngCurrentSeparPos += _DataLogColHeaderSeparatorPos(intColumnSizeIndex + 1) - _DataLogColHeaderSeparatorPos(intColumnSizeIndex)
             Next
             'See if total width is over the page width available
             Dim sngLastColumnRightEndPos As Single
-            sngLastColumnRightEndPos = _sngLeftMargin + intCurrentSspare
+            sngLastColumnRightEndPos = _sngLeftMargin + sngCurrentSeparPos
             'Chop additional columns and update settings array
             'The column that overshoots the page width is actually not plottet anything. But the column before it
             'will have extra member indicating where the last page column printout is starting. The other column names 
@@ -2226,32 +2226,32 @@ Public Class CPrinter_ReportEngine
     Private Function ShowDataOrNot(ByVal pstrOverallResult As String) As Boolean
         '  First find out if any color indications should be printed
         '   Then determine if this row of data will be printed at all
-        Dim blnDataRowIsExcempted As Boolean = False
+        Dim blnShowRow As Boolean = False
         If _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_ALL_RESULTS Then
-            blnDataRowIsExcempted = True
+            blnShowRow = True
         ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_PASSED_RESULTS Then
             'Only show data when variable strOverallResult = "Pass"
             If pstrOverallResult = _locStringResource.GetString("RESULT_PASS") Then
-                blnDataRowIsExcempted = True
+                blnShowRow = True
             End If
         ElseIf _mainGALRORENRef.ResultsOptionsSettings.ResultsFilter = MEnums.eRESULTS_FILTER.SHOW_FAILED_RESULTS Then
             'Only show data when variable strOverallResult = "Fail"
             If pstrOverallResult = _locStringResource.GetString("RESULT_FAIL") Then
-                blnDataRowIsExcempted = True
+                blnShowRow = True
             End If
         End If
-        Return blnDataRowIsExcempted
+        Return blnShowRow
     End Function
     Private Sub Print_Results_DataRows(ByRef pev As System.Drawing.Printing.PrintPageEventArgs)
         _mainGALRORENRef.AppendToDebugLogFile("          Print_Results_DataRows_V2()", True)
         Dim dtrCurrentDataTableRow As DataRow
         Dim intMaxNumLines As Integer
         Dim sngRowHeight As Single
-        Dim boolDataRowWithinInBottomMarginBounds As Boolean
+        Dim boolDataRowCrossesBottomMargin As Boolean
         Dim strOverAllResult As String
         Dim intDataRowIndex As Integer
-        Dim intXRayFirstDataRowIndex As Integer
-        Dim intXRayLastDataRowIndex As Integer
+        Dim intFirstBoardRowIndex As Integer
+        Dim intLastBoardRowIndex As Integer
         Dim blnCurrentRowDataIsToBePrinted As Boolean
         Dim intDataTableColumnIndex As Integer
         Dim intResultColumnIndex As Integer
@@ -2272,10 +2272,10 @@ Public Class CPrinter_ReportEngine
             ' leaves, and the next page jumps straight to it.
             For intDataRowIndex = 0 To _mainGALRORENRef.CITS_Data.Results_DataTable.Rows.Count - 1
                 'Check if DataRow fits within page bounds
-                boolDataRowWithinInBottomMarginBounds = DataRow_MarginCollision(_sngBottomMargin - _sngFooterTopOffset - (_Footer.Height), _
+                boolDataRowCrossesBottomMargin = DataRow_MarginCollision(_sngBottomMargin - _sngFooterTopOffset - (_Footer.Height), _
                                                                                 sngTotalDataRowHeight)
                 'If any row does not fit within Bottom margin bounds, then get out of the loop and return
-                If boolDataRowWithinInBottomMarginBounds = True Then
+                If boolDataRowCrossesBottomMargin = True Then
                     pev.HasMorePages = True
                     _intResultsRowIndexToResumeFrom = intDataRowIndex
                     Exit For
@@ -2292,8 +2292,8 @@ Public Class CPrinter_ReportEngine
 
                 ' Rows between these two indices go through the results filter. Rows outside them
                 ' always print.
-                intXRayFirstDataRowIndex = _mainGALRORENRef.GetResultsFirstDataRowIndex()
-                intXRayLastDataRowIndex = _mainGALRORENRef.GetResultsLastDataRowIndex()
+                intFirstBoardRowIndex = _mainGALRORENRef.GetResultsFirstDataRowIndex()
+                intLastBoardRowIndex = _mainGALRORENRef.GetResultsLastDataRowIndex()
 
                 dtrCurrentDataTableRow = _mainGALRORENRef.CITS_Data.Results_DataTable.Rows(intDataRowIndex)
                 strOverAllResult = dtrCurrentDataTableRow(1).ToString
@@ -2307,7 +2307,7 @@ Public Class CPrinter_ReportEngine
                 'Only when Boardstatus filter = All, print all boards,
                 'When boardstatus filter = pass, don't print if failed results
                 'and when boardstatus filter = fail, don't print if passed.
-                If intDataRowIndex < intXRayFirstDataRowIndex OrElse intDataRowIndex > intXRayLastDataRowIndex Then
+                If intDataRowIndex < intFirstBoardRowIndex OrElse intDataRowIndex > intLastBoardRowIndex Then
                     blnCurrentRowDataIsToBePrinted = True
                 End If
                 ' Filtered-out rows do not move Y, so they take no space on the page.
@@ -2320,12 +2320,12 @@ Public Class CPrinter_ReportEngine
                         'Only print overall result and any icon in very first data column - except for the last summary row
                         intDataTableColumnIndex = GetDataTableColumnIndex(_ResultsColumnHeader_Name_And_Sizes_Array(intResultColumnIndex).FullText)
                         'Do for intDataRowIndex within Measurement boundaries
-                        If intDataRowIndex >= intXRayFirstDataRowIndex AndAlso _
-                           intDataRowIndex <= intXRayLastDataRowIndex Then
+                        If intDataRowIndex >= intFirstBoardRowIndex AndAlso _
+                           intDataRowIndex <= intLastBoardRowIndex Then
                             If intResultColumnIndex = 0 Then
                                 PrintIcon_Results(pev, intResultColumnIndex, strOverAllResult)
                             End If
-                        ElseIf intDataRowIndex >= (intXRayLastDataRowIndex + 2) Then
+                        ElseIf intDataRowIndex >= (intLastBoardRowIndex + 2) Then
                             ' Rows from last + 2 onward get the statistics icon. Row last + 1 gets
                             ' no icon at all.
                             If intResultColumnIndex = 0 Then
@@ -2333,7 +2333,7 @@ Public Class CPrinter_ReportEngine
                             End If
                         End If
                         'Print data for every cell, inclusive icons
-                        If intDataRowIndex < intXRayFirstDataRowIndex Then
+                        If intDataRowIndex < intFirstBoardRowIndex Then
                             ' Rows before the first data row print bold, and they are centred
                             ' using the bold font's width.
                             PrintString_Results_Data_Text_CenterJustified_Bold(pev, intResultColumnIndex, _
@@ -2419,8 +2419,8 @@ Public Class CPrinter_ReportEngine
             For intRow = 0 To _mainGALRORENRef.CITS_Data.Results_DataTable.Rows.Count - 1
                 'Check if current row should be printed or not
 
-                Dim intXRayFirstDataRowIndex As Integer = _mainGALRORENRef.GetResultsFirstDataRowIndex()
-                Dim intXRayLastDataRowIndex As Integer = _mainGALRORENRef.GetResultsLastDataRowIndex()
+                Dim intFirstBoardRowIndex As Integer = _mainGALRORENRef.GetResultsFirstDataRowIndex()
+                Dim intLastBoardRowIndex As Integer = _mainGALRORENRef.GetResultsLastDataRowIndex()
                 currentRow = _mainGALRORENRef.CITS_Data.Results_DataTable.Rows(intRow)
                 Dim strOverallResult As String = currentRow.Item(1).ToString
                 Dim blnCurrentRowDataIsToBePrinted As Boolean = ShowDataOrNot(strOverallResult)
@@ -2432,14 +2432,14 @@ Public Class CPrinter_ReportEngine
                 'Only when Boardstatus filter = All, print all boards,
                 'When boardstatus filter = pass, don't print if failed results
                 'and when boardstatus filter = fail, don't print if passed.
-                If intRow < intXRayFirstDataRowIndex OrElse intRow > intXRayLastDataRowIndex Then
+                If intRow < intFirstBoardRowIndex OrElse intRow > intLastBoardRowIndex Then
                     blnCurrentRowDataIsToBePrinted = True
                 End If
                 If blnCurrentRowDataIsToBePrinted = True Then
                     strDataRowString = ""
                     For intColumn = 0 To _mainGALRORENRef.CITS_Data.Results_DataTable.Columns.Count - 1
                         intCellActualValue = intColumn
-                        If intRow < intXRayFirstDataRowIndex Then   'Summary info
+                        If intRow < intFirstBoardRowIndex Then   'Summary info
                             strDataRowString &= currentRow.Item(intCellActualValue).ToString & "|"
                         Else    'In/Out Resistance measurement info
                             strDataRowString &= currentRow.Item(intCellActualValue).ToString & "|"
@@ -2621,7 +2621,7 @@ Public Class CPrinter_ReportEngine
     Private Sub Process_Results_MinColHeaderSeparatorPos(ByRef pev As System.Drawing.Printing.PrintPageEventArgs)
         'Adjust fonts later to fit
         Try
-            Dim intCurrentSpare As Single
+            Dim sngCurrentSeparPos As Single
             Dim sngMaxNamedColWidth, sngMaxDataColWidth As Single
             Dim intTotalColWidth As Single
             Dim sngMaxPossiblePageWidth As Single
@@ -2639,7 +2639,7 @@ Public Class CPrinter_ReportEngine
 
             ReDim _ResultsColHeaderSeparatorPos(UBound(_ResultsColumnHeader_Name_And_Sizes_Array) + 1)
             'Find max column width
-            intCurrentSpare = 0
+            sngCurrentSeparPos = 0
 
             'Get max possible page width
             sngMaxPossiblePageWidth = _sngLeftMargin + (_sngRightMargin - _sngLeftMargin)
@@ -2672,9 +2672,9 @@ Public Class CPrinter_ReportEngine
                 End If
 
                 'Set _ResultsColHeaderSeparatorPos for one ahead (right side of font)
-                _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) = _ResultsColHeaderSeparatorPos(0) + intCurrentSpare + intTotalColWidth + _sngColumnHeaderCellPadding * 2
+                _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) = _ResultsColHeaderSeparatorPos(0) + sngCurrentSeparPos + intTotalColWidth + _sngColumnHeaderCellPadding * 2
 
-                intCurrentSpare += _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) - _ResultsColHeaderSeparatorPos(intColumnSizeIndex)
+                sngCurrentSeparPos += _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) - _ResultsColHeaderSeparatorPos(intColumnSizeIndex)
             Next
             'OK, rest depends on whether all data is printed or crash occurred at first page
             'In case of page rash in second or more page the intDataTableStartPosistion is where to start
@@ -2707,7 +2707,7 @@ Public Class CPrinter_ReportEngine
                 End If
 
                 'Set _ResultsColHeaderSeparatorPos for one ahead (right side of font)
-                _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) = _ResultsColHeaderSeparatorPos(0) + intCurrentSpare + intTotalColWidth + _sngColumnHeaderCellPadding * 2
+                _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) = _ResultsColHeaderSeparatorPos(0) + sngCurrentSeparPos + intTotalColWidth + _sngColumnHeaderCellPadding * 2
 
                 'Save values if page crash occurs
                 If blnColumnOverShootsRightPageMargin = False AndAlso _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) > _sngRightMargin Then
@@ -2733,12 +2733,12 @@ Public Class CPrinter_ReportEngine
                     End If
                     strSelectedResultsColumnFieldName_AtCrash = _ResultsColumnHeader_Name_And_Sizes_Array(intColumnIndexAtCrash).FullText 'This should be the last result column that barely will fit
                 End If
-                intCurrentSpare += _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) - _ResultsColHeaderSeparatorPos(intColumnSizeIndex)
+                sngCurrentSeparPos += _ResultsColHeaderSeparatorPos(intColumnSizeIndex + 1) - _ResultsColHeaderSeparatorPos(intColumnSizeIndex)
                 intSecondDataRowColumnIndex += 1
             Next
             'See if total width is over the page width available
             Dim sngLastColumnRightEndPos As Single
-            sngLastColumnRightEndPos = _sngLeftMargin + intCurrentSpare
+            sngLastColumnRightEndPos = _sngLeftMargin + sngCurrentSeparPos
             'Chop additional columns and update settings array
             'The column that overshoots the page width is actually not plottet anything. But the column before it
             'will have extra member indicating where the last page column printout is starting. The other column names 
@@ -3056,11 +3056,11 @@ Public Class CPrinter_ReportEngine
     ''' </summary>
     Private Function HeaderBlock_MarginCollision(ByVal psngBottomMargin As Single, ByVal psngColHeaderBlockHeight As Single) As Boolean
         Dim sngTempYPos As Single = _sngYPos
-        Dim blnNoCollision As Boolean = False
+        Dim blnCollision As Boolean = False
         If sngTempYPos + psngColHeaderBlockHeight >= psngBottomMargin Then
-            blnNoCollision = True
+            blnCollision = True
         End If
-        Return blnNoCollision
+        Return blnCollision
     End Function
 
     ''' <summary>
@@ -3069,13 +3069,13 @@ Public Class CPrinter_ReportEngine
     ''' </summary>
     Private Function DataRow_MarginCollision(ByVal psngBottomMargin As Single, ByVal psngRowHeight As Single) As Boolean
         Dim sngTempYPos As Single = _sngYPos
-        Dim blnNoCollision As Boolean = False
+        Dim blnCollision As Boolean = False
         If sngTempYPos + psngRowHeight >= psngBottomMargin Then
-            blnNoCollision = True
+            blnCollision = True
         Else
-            blnNoCollision = False
+            blnCollision = False
         End If
-        Return blnNoCollision
+        Return blnCollision
     End Function
 
     ''' <summary>

@@ -271,13 +271,13 @@ Partial Public Class frmMain
     Public Function Get_GALROREN_Filename_SequenceNumber(ByVal pstrPath As String, ByVal pstrBaseFilename As String) As Integer
 
         Dim intNumber As Integer = 1    'Initialise number sequence increment
-        Dim blnDoesExist As Boolean = False
+        Dim blnFreeNameFound As Boolean = False
 
-        While (blnDoesExist = False)                        'Loop through to check if already exists
+        While (blnFreeNameFound = False)                        'Loop through to check if already exists
             If IO.File.Exists(pstrPath & pstrBaseFilename & "_" & intNumber.ToString & ".galroren") = True Then
                 intNumber = intNumber + 1
             Else
-                blnDoesExist = True
+                blnFreeNameFound = True
             End If
         End While
 

@@ -140,7 +140,7 @@ Public Class frmBRIVIMEX_SummaryOptions
     ''' Despite the name, this also copies every value into SummaryOptionsSettings. It does not
     ''' write the registry.
     ''' </summary>
-    Private Sub SaveDialogSettings_To_LocalVariables()
+    Private Sub SaveDialogSettings_To_SummaryOptions()
 
         _strReportTitle = txtReportTitle.Text
         _strCompanyName = txtCompanyName.Text
@@ -271,7 +271,7 @@ Public Class frmBRIVIMEX_SummaryOptions
     ''' </summary>
     Private Sub Button_OK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_OK.Click
 
-        SaveDialogSettings_To_LocalVariables()
+        SaveDialogSettings_To_SummaryOptions()
 
         _mainGALRORENRef.SummaryOptionsSettings.SaveAllSummarySettingsToRegistry()
 
