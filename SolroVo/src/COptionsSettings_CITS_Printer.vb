@@ -226,7 +226,7 @@ Public Class COptionsSettings_CITS_Printer
     ' Page Margins
     Private _inchMargins As New Drawing.Printing.Margins
     ' Page Orientation
-    Private _intPageOrientation As Integer = 1
+    Private _intPageOrientation As Integer = CommonCE.MEnums.ePAGE_ORIENTATION.LANDSCAPE
     ' Show Manufacturer Logo
     Private _blnShowPolarLogo As Boolean = True
     ' Show User Logo

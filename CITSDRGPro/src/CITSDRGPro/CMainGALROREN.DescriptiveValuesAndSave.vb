@@ -28,35 +28,35 @@ Partial Public Class CMainGALROREN
             ' Force the "Cal Valid" string to indicate that the cal was not valid.
 
             If _citsData.CITS_DataLog_Version = "21.11" Then
-                strArr(67) = "0001"
+                strArr(67) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "18.05" Then
-                strArr(76) = "0001"
+                strArr(76) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "17.10" Then
-                strArr(74) = "0001"
+                strArr(74) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "17.05" Then
-                strArr(73) = "0001"
+                strArr(73) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "15.01" Then
-                strArr(64) = "0001"
+                strArr(64) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "14.11" Then
-                strArr(64) = "0001"
+                strArr(64) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "2.00" Then
-                strArr(60) = "0001"
+                strArr(60) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf (_citsData.CITS_DataLog_Version = "1.91") Or (_citsData.CITS_DataLog_Version = "1.90") Then
-                strArr(55) = "0001"
+                strArr(55) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.80" Then
-                strArr(53) = "0001"
+                strArr(53) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.61" Then
-                strArr(51) = "0001"
+                strArr(51) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.60" Then
-                strArr(49) = "0001"
+                strArr(49) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.50" Then
-                strArr(48) = "0001"
+                strArr(48) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.40" Then
-                strArr(47) = "0001"
+                strArr(47) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.20" Then
-                strArr(44) = "0001"
+                strArr(44) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             ElseIf _citsData.CITS_DataLog_Version = "1.10" Then
-                strArr(39) = "0001"
+                strArr(39) = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ
             Else
                 ' The message is shown once for each record. The record is still rebuilt and
                 ' stored below even though no field was changed.
@@ -237,197 +237,197 @@ Partial Public Class CMainGALROREN
         Dim strStructureName As String = ""
 
         Select Case p_intStructureNumber
-            Case 1132
+            Case CommonCE.MConstants._intBROADSIDESTRIPLINE2S
                 strStructureName = "Broadside Stripline 2S"
-            Case 1133
+            Case CommonCE.MConstants._intBROADSIDESTRIPLINE3S
                 strStructureName = "Broadside Stripline 3S"
-            Case 851
+            Case CommonCE.MConstants._intCOATEDCOPLANARSTRIPS1B
                 strStructureName = "Coated Coplanar Strips 1B"
-            Case 852
+            Case CommonCE.MConstants._intCOATEDCOPLANARSTRIPS2B
                 strStructureName = "Coated Coplanar Strips 2B"
-            Case 452
+            Case CommonCE.MConstants._intCOATEDCOPLANARSTRIPSWITHLOWERGND2B
                 strStructureName = "Coated Coplanar Strips With Lower GND 2B"
-            Case 451
+            Case CommonCE.MConstants._intCOATEDCOPLANARSTRIPSWITHLOWERGND1B
                 strStructureName = "Coated Coplanar Strips With Lower GND 1B"
-            Case 651
+            Case CommonCE.MConstants._intCOATEDCOPLANARWAVEGUIDE1B
                 strStructureName = "Coated Coplanar Waveguide 1B"
-            Case 652
+            Case CommonCE.MConstants._intCOATEDCOPLANARWAVEGUIDE2B
                 strStructureName = "Coated Coplanar Waveguide 2B"
-            Case 251
+            Case CommonCE.MConstants._intCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
                 strStructureName = "Coated Coplanar Waveguide With Lower GND 1B"
-            Case 252
+            Case CommonCE.MConstants._intCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
                 strStructureName = "Coated Coplanar Waveguide With Lower GND 2B"
-            Case 51
+            Case CommonCE.MConstants._intCOATEDMICROSTRIP1B
                 strStructureName = "Coated Microstrip 1B"
-            Case 52
+            Case CommonCE.MConstants._intCOATEDMICROSTRIP2B
                 strStructureName = "Coated Microstrip 2B"
-            Case 951
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARSTRIPS1B
                 strStructureName = "Diff Coated Coplanar Strips 1B"
-            Case 952
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARSTRIPS2B
                 strStructureName = "Diff Coated Coplanar Strips 2B"
-            Case 551
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND1B
                 strStructureName = "Diff Coated Coplanar Strips With Lower GND 1B"
-            Case 552
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARSTRIPSWITHLOWERGND2B
                 strStructureName = "Diff Coated Coplanar Strips With Lower GND 2B"
-            Case 751
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARWAVEGUIDE1B
                 strStructureName = "Diff Coated Coplanar Waveguide 1B"
-            Case 752
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARWAVEGUIDE2B
                 strStructureName = "Diff Coated Coplanar Waveguide 2B"
-            Case 351
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND1B
                 strStructureName = "Diff Coated Coplanar Waveguide With Lower GND 1B"
-            Case 352
+            Case CommonCE.MConstants._intDIFFCOATEDCOPLANARWAVEGUIDEWITHLOWERGND2B
                 strStructureName = "Diff Coated Coplanar Waveguide With Lower GND 2B"
-            Case 922
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARSTRIPS1B1A
                 strStructureName = "Diff Embedded Coplanar Strips 1B1A"
-            Case 923
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARSTRIPS2B1A
                 strStructureName = "Diff Embedded Coplanar Strips 2B1A"
-            Case 522
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
                 strStructureName = "Diff Embedded Coplanar Strips With Lower GND 1B1A"
-            Case 523
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
                 strStructureName = "Diff Embedded Coplanar Strips With Lower GND 2B1A"
-            Case 722
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARWAVEGUIDE1B1A
                 strStructureName = "Diff Embedded Coplanar Waveguide 1B1A"
-            Case 723
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARWAVEGUIDE2B1A
                 strStructureName = "Diff Embedded Coplanar Waveguide 2B1A"
-            Case 322
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
                 strStructureName = "Diff Embedded Coplanar Waveguide With Lower GND 1B1A"
-            Case 323
+            Case CommonCE.MConstants._intDIFFEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
                 strStructureName = "Diff Embedded Coplanar Waveguide With Lower GND 2B1A"
-            Case 532
+            Case CommonCE.MConstants._intDIFFOFFSETCOPLANARSTRIPS1B1A
                 strStructureName = "Diff Offset Coplanar Strips 1B1A"
-            Case 533
+            Case CommonCE.MConstants._intDIFFOFFSETCOPLANARSTRIPS2B1A
                 strStructureName = "Diff Offset Coplanar Strips 2B1A"
-            Case 332
+            Case CommonCE.MConstants._intDIFFOFFSETCOPLANARWAVEGUIDE1B1A
                 strStructureName = "Diff Offset Coplanar Waveguide 1B1A"
-            Case 333
+            Case CommonCE.MConstants._intDIFFOFFSETCOPLANARWAVEGUIDE2B1A
                 strStructureName = "Diff Offset Coplanar Waveguide 2B1A"
-            Case 911
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARSTRIPS1B
                 strStructureName = "Diff Surface Coplanar Strips 1B"
-            Case 912
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARSTRIPS2B
                 strStructureName = "Diff Surface Coplanar Strips 2B"
-            Case 511
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARSTRIPSWITHLOWERGND1B
                 strStructureName = "Diff Surface Coplanar Strips With Lower GND 1B"
-            Case 512
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARSTRIPSWITHLOWERGND2B
                 strStructureName = "Diff Surface Coplanar Strips With Lower GND 2B"
-            Case 711
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARWAVEGUIDE1B
                 strStructureName = "Diff Surface Coplanar Waveguide 1B"
-            Case 712
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARWAVEGUIDE2B
                 strStructureName = "Diff Surface Coplanar Waveguide 2B"
-            Case 311
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
                 strStructureName = "Diff Surface Coplanar Waveguide With Lower GND 1B"
-            Case 312
+            Case CommonCE.MConstants._intDIFFSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
                 strStructureName = "Diff Surface Coplanar Waveguide With Lower GND 2B"
-            Case 151
+            Case CommonCE.MConstants._intEDGECOUPLEDCOATEDMICROSTRIP1B
                 strStructureName = "Edge Coupled Coated Microstrip 1B"
-            Case 152
+            Case CommonCE.MConstants._intEDGECOUPLEDCOATEDMICROSTRIP2B
                 strStructureName = "Edge Coupled Coated Microstrip 2B"
-            Case 122
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A
                 strStructureName = "Edge Coupled Embedded Microstrip 1B1A"
-            Case 128
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP1B1A1R
                 strStructureName = "Edge Coupled Embedded Microstrip 1B1A1R"
-            Case 125
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A
                 strStructureName = "Edge Coupled Embedded Microstrip 1B2A"
-            Case 165
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B2A
                 strStructureName = "Edge Coupled Embedded Microstrip 1E1B2A"
-            Case 123
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A
                 strStructureName = "Edge Coupled Embedded Microstrip 2B1A"
-            Case 129
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP2B1A1R
                 strStructureName = "Edge Coupled Embedded Microstrip 2B1A1R"
-            Case 124
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A
                 strStructureName = "Edge Coupled Embedded Microstrip 2B2A"
-            Case 194
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP2B2A1R
                 strStructureName = "Edge Coupled Embedded Microstrip 2B2A1R"
-            Case 132
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE1B1A
                 strStructureName = "Edge Coupled Offset Stripline 1B1A"
-            Case 137
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE1B1A1R
                 strStructureName = "Edge Coupled Offset Stripline 1B1A1R"
-            Case 135
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE1B2A
                 strStructureName = "Edge Coupled Offset Stripline 1B2A"
-            Case 139
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE1B2A1R
                 strStructureName = "Edge Coupled Offset Stripline 1B2A1R"
-            Case 133
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE2B1A
                 strStructureName = "Edge Coupled Offset Stripline 2B1A"
-            Case 138
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE2B1A1R
                 strStructureName = "Edge Coupled Offset Stripline 2B1A1R"
-            Case 134
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE2B2A
                 strStructureName = "Edge Coupled Offset Stripline 2B2A"
-            Case 140
+            Case CommonCE.MConstants._intEDGECOUPLEDOFFSETSTRIPLINE2B2A1R
                 strStructureName = "Edge Coupled Offset Stripline 2B2A1R"
-            Case 111
+            Case CommonCE.MConstants._intEDGECOUPLEDSURFACEMICROSTRIP1B
                 strStructureName = "Edge Coupled Surface Microstrip 1B"
-            Case 112
+            Case CommonCE.MConstants._intEDGECOUPLEDSURFACEMICROSTRIP2B
                 strStructureName = "Edge Coupled Surface Microstrip 2B"
-            Case 127
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP1B2A1R
                 strStructureName = "Edge Coupled Embedded Microstrip 1B2A1R"
-            Case 164
+            Case CommonCE.MConstants._intEDGECOUPLEDEMBEDDEDMICROSTRIP1E1B1A
                 strStructureName = "Edge Coupled Embedded Microstrip 1E1B1A"
-            Case 822
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARSTRIPS1B1A
                 strStructureName = "Embedded Coplanar Strips 1B1A"
-            Case 823
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARSTRIPS2B1A
                 strStructureName = "Embedded Coplanar Strips 2B1A"
-            Case 422
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
                 strStructureName = "Embedded Coplanar Strips With Lower GND 1B1A"
-            Case 423
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
                 strStructureName = "Embedded Coplanar Strips With Lower GND 2B1A"
-            Case 622
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARWAVEGUIDE1B1A
                 strStructureName = "Embedded Coplanar Waveguide 1B1A"
-            Case 623
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARWAVEGUIDE2B1A
                 strStructureName = "Embedded Coplanar Waveguide 2B1A"
-            Case 222
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND1B1A
                 strStructureName = "Embedded Coplanar Waveguide With Lower GND 1B1A"
-            Case 223
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARWAVEGUIDEWITHLOWERGND2B1A
                 strStructureName = "Embedded Coplanar Waveguide With Lower GND 2B1A"
-            Case 22
+            Case CommonCE.MConstants._intEMBEDDEDMICROSTRIP1B1A
                 strStructureName = "Embedded Microstrip 1B1A"
-            Case 25
+            Case CommonCE.MConstants._intEMBEDDEDMICROSTRIP1B2A
                 strStructureName = "Embedded Microstrip 1B2A"
-            Case 64
+            Case CommonCE.MConstants._intEMBEDDEDMICROSTRIP1E1B1A
                 strStructureName = "Embedded Microstrip 1E1B1A"
-            Case 65
+            Case CommonCE.MConstants._intEMBEDDEDMICROSTRIP1E1B2A
                 strStructureName = "Embedded Microstrip 1E1B2A"
-            Case 23
+            Case CommonCE.MConstants._intEMBEDDEDMICROSTRIP2B1A
                 strStructureName = "Embedded Microstrip 2B1A"
-            Case 24
+            Case CommonCE.MConstants._intEMBEDDEDMICROSTRIP2B2A
                 strStructureName = "Embedded Microstrip 2B2A"
-            Case 422
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARSTRIPSWITHLOWERGND1B1A
                 strStructureName = "Embedded Coplanar Strips With Lower GND 1B1A"
-            Case 423
+            Case CommonCE.MConstants._intEMBEDDEDCOPLANARSTRIPSWITHLOWERGND2B1A
                 strStructureName = "Embedded Coplanar Strips With Lower GND 2B1A"
-            Case 432
+            Case CommonCE.MConstants._intOFFSETCOPLANARSTRIPS1B1A
                 strStructureName = "Offset Coplanar Strips 1B1A"
-            Case 433
+            Case CommonCE.MConstants._intOFFSETCOPLANARSTRIPS2B1A
                 strStructureName = "Offset Coplanar Strips 2B1A"
-            Case 232
+            Case CommonCE.MConstants._intOFFSETCOPLANARWAVEGUIDE1B1A
                 strStructureName = "Offset Coplanar Waveguide 1B1A"
-            Case 233
+            Case CommonCE.MConstants._intOFFSETCOPLANARWAVEGUIDE2B1A
                 strStructureName = "Offset Coplanar Waveguide 2B1A"
-            Case 32
+            Case CommonCE.MConstants._intOFFSETSTRIPLINE1B1A
                 strStructureName = "Offset Stripline 1B1A"
-            Case 35
+            Case CommonCE.MConstants._intOFFSETSTRIPLINE1B2A
                 strStructureName = "Offset Stripline 1B2A"
-            Case 33
+            Case CommonCE.MConstants._intOFFSETSTRIPLINE2B1A
                 strStructureName = "Offset Stripline 2B1A"
-            Case 34
+            Case CommonCE.MConstants._intOFFSETSTRIPLINE2B2A
                 strStructureName = "Offset Stripline 2B2A"
-            Case 811
+            Case CommonCE.MConstants._intSURFACECOPLANARSTRIPS1B
                 strStructureName = "Surface Coplanar Strips 1B"
-            Case 812
+            Case CommonCE.MConstants._intSURFACECOPLANARSTRIPS2B
                 strStructureName = "Surface Coplanar Strips 2B"
-            Case 411
+            Case CommonCE.MConstants._intSURFACECOPLANARSTRIPSWITHLOWERGND1B
                 strStructureName = "Surface Coplanar Strips With Lower GND 1B"
-            Case 412
+            Case CommonCE.MConstants._intSURFACECOPLANARSTRIPSWITHLOWERGND2B
                 strStructureName = "Surface Coplanar Strips With Lower GND 2B"
-            Case 611
+            Case CommonCE.MConstants._intSURFACECOPLANARWAVEGUIDE1B
                 strStructureName = "Surface Coplanar Waveguide 1B"
-            Case 612
+            Case CommonCE.MConstants._intSURFACECOPLANARWAVEGUIDE2B
                 strStructureName = "Surface Coplanar Waveguide 2B"
-            Case 211
+            Case CommonCE.MConstants._intSURFACECOPLANARWAVEGUIDEWITHLOWERGND1B
                 strStructureName = "Surface Coplanar Waveguide With Lower GND 1B"
-            Case 212
+            Case CommonCE.MConstants._intSURFACECOPLANARWAVEGUIDEWITHLOWERGND2B
                 strStructureName = "Surface Coplanar Waveguide With Lower GND 2B"
-            Case 11
+            Case CommonCE.MConstants._intSURFACEMICROSTRIP1B
                 strStructureName = "Surface Microstrip 1B"
-            Case 12
+            Case CommonCE.MConstants._intSURFACEMICROSTRIP2B
                 strStructureName = "Surface Microstrip 2B"
         End Select
 

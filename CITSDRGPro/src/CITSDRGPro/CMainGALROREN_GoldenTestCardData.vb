@@ -643,8 +643,8 @@ Partial Public Class CMainGALROREN
       If Trim(pSplitArray(i).ToString) <> "" Then
         str = Trim(pSplitArray(i).ToString)
         'add % symbol
-        If _citsData.DataLog_FieldHeaderColl(i).FieldID = 105 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 106 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 408 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 409 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 410 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 411 _
-           Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 502 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 503 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 504 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 505 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 506 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 507 Or _citsData.DataLog_FieldHeaderColl(i).FieldID = 508 Then
+        If _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.Tol_plus Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.Tol_minus Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.LPE1TolPlus Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.LPE1TolMinus Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.LPE2TolPlus Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.LPE2TolMinus _
+           Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.IntTolEnabled_En Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.IntTolPass Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.IntTolFail Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.COND_LowFreq_ImpTol1Pass Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.COND_LowFreq_ImpTol1Fail Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.COND_HighFreq_ImpTol2Pass Or _citsData.DataLog_FieldHeaderColl(i).FieldID = CommonCE.MEnums.eCOLUMN_LABEL.COND_HighFreq_ImpTol2Fail Then
           _citsData.DataLog_FieldHeaderColl(i).FieldName = str + " %"
         Else
           _citsData.DataLog_FieldHeaderColl(i).FieldName = str
@@ -706,7 +706,7 @@ Partial Public Class CMainGALROREN
       ' An empty counter becomes "0000" and is imported. Only the exact text "0001" skips the row,
       ' so "1" or " 0001" is imported.
       If String.IsNullOrEmpty(strReadMarker) Then
-        strReadMarker = "0000"
+        strReadMarker = CommonCE.MConstants._strLOGFILE_DATA_NOT_READ
       End If
 
       'The DIFF file is created every time CITSroot is opened and if you have normally two sessions operating at the same time (because they share the same CITS-data)
@@ -714,7 +714,7 @@ Partial Public Class CMainGALROREN
       'So, this is a hack to skip reading data from previous sessions from the DIFF file: only read the new boards tested during the actual session with 'Serial file read out
 
 
-      If strReadMarker = "0001" Then
+      If strReadMarker = CommonCE.MConstants._strLOGFILE_DATA_MARKED_AS_READ Then
         'skip reading this board's info
         blnImportRow = False
       Else

@@ -133,19 +133,19 @@ Public Class CPrinter_Header
             Dim field As CITS_Proc.CCITS_DataFieldHeader = CType(arrFields.Item(i), CITS_Proc.CCITS_DataFieldHeader)
 
             Select Case field.FieldID
-                Case 127 ' Job Number
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Job_Number
                     strJobNo = row.GetFieldValue_ByFieldID(field.FieldID)
-                Case 131 ' Board Type
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Board_Type
                     strBoardType = row.GetFieldValue_ByFieldID(field.FieldID)
-                Case 132 ' Part Number
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Part_Number
                     strPartNumber = row.GetFieldValue_ByFieldID(field.FieldID)
-                Case 125 ' Date Code
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Date_Code
                     strDateCode = row.GetFieldValue_ByFieldID(field.FieldID)
-                Case 126 ' Operator Name
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Operator_Name
                     strOperator = row.GetFieldValue_ByFieldID(field.FieldID)
-                Case 114 ' Test From
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Test_From
                     strTestFrom = row.GetFieldValue_ByFieldID(field.FieldID)
-                Case 115 ' Test To
+                Case CommonCE.MEnums.eCOLUMN_LABEL.Test_To
                     strTestTo = row.GetFieldValue_ByFieldID(field.FieldID)
             End Select
         Next

@@ -286,7 +286,7 @@ Public Class CPrinter_ReportEngine
     Private Sub Init_DefaultPageAndPrinterSettings()
         Try
             'Sets default orientation
-            If _mainGALRORENRef.PrintOptionsSettings.PageOrientation = 0 Then
+            If _mainGALRORENRef.PrintOptionsSettings.PageOrientation = MEnums.ePAGE_ORIENTATION.PORTRAIT Then
                 _docDataDocument.DefaultPageSettings.Landscape = False
             Else
                 _docDataDocument.DefaultPageSettings.Landscape = True
@@ -1501,7 +1501,7 @@ Public Class CPrinter_ReportEngine
                         End If
                     ElseIf CStringAndBitmapTools.HasNumbers(strFieldData) = True Then
                         If _intNumberPrecision > 0 Then
-                            If fldHeader.FieldID = 108 Then
+                            If fldHeader.FieldID = MEnums.eCOLUMN_LABEL.Loss_Comp Then
                                 strFieldData = FormatNumberContainedInString(strFieldData)
                                 strFieldData = ForceToDotDecimalSeparator(strFieldData)
                             End If
@@ -1913,7 +1913,7 @@ Public Class CPrinter_ReportEngine
                         End If
                     ElseIf CStringAndBitmapTools.HasNumbers(strFieldData) = True Then
                         If _intNumberPrecision > 0 Then
-                            If fldHeader.FieldID = 108 Then
+                            If fldHeader.FieldID = MEnums.eCOLUMN_LABEL.Loss_Comp Then
                                 strFieldData = FormatNumberContainedInString((strFieldData))
                                 strFieldData = ForceToDotDecimalSeparator(strFieldData)
                             End If
@@ -3706,7 +3706,7 @@ Public Class CPrinter_ReportEngine
                 diaSetup.PageSettings.Margins = tenMm_MetricMargins
                 diaSetup.Document.DefaultPageSettings.Margins = tenMm_MetricMargins
                 diaSetup.MinMargins = tenmm_MinMargins
-                If _mainGALRORENRef.PrintOptionsSettings.PageOrientation = 0 Then
+                If _mainGALRORENRef.PrintOptionsSettings.PageOrientation = MEnums.ePAGE_ORIENTATION.PORTRAIT Then
                     diaSetup.PageSettings.Landscape = False
                 Else
                     diaSetup.PageSettings.Landscape = True
@@ -3716,7 +3716,7 @@ Public Class CPrinter_ReportEngine
                 diaSetup.PageSettings.Margins = _mainGALRORENRef.PrintOptionsSettings.InchMargins     'Initialize pagesetupDialog with current values from drgobject
                 diaSetup.Document.DefaultPageSettings.Margins = _mainGALRORENRef.PrintOptionsSettings.InchMargins
                 diaSetup.MinMargins = _inchMinMargins
-                If _mainGALRORENRef.PrintOptionsSettings.PageOrientation = 0 Then
+                If _mainGALRORENRef.PrintOptionsSettings.PageOrientation = MEnums.ePAGE_ORIENTATION.PORTRAIT Then
                     diaSetup.PageSettings.Landscape = False
                 Else
                     diaSetup.PageSettings.Landscape = True
