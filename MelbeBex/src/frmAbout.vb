@@ -41,7 +41,7 @@ Public Class frmAbout
 
         _strApplicationVersion = My.Application.Info.Version.Major & "." & strBuildMinorValue & "." & My.Application.Info.Version.Build & "." & My.Application.Info.Version.Revision
 
-        _strExecutablePath = CStringAndBitmapTools.GetFileName_And_Ext_Only(Application.ExecutablePath.ToString)
+        _strExecutablePath = CStringAndBitmapTools.GetFileName_And_Ext_Only(Application.ExecutablePath)
 
         _strPSecDLLVersion = "NA"
         _strRegisteredTo = "NA"

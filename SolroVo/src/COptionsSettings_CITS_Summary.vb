@@ -373,7 +373,7 @@ Public Class COptionsSettings_CITS_Summary
 
     Private Sub Save_RegistrySetting_TitleFont()
 
-        _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Title_Name", fntTitleFont.Name.ToString, RegistryValueKind.[String])
+        _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Title_Name", fntTitleFont.Name, RegistryValueKind.[String])
         ' Size is stored as the raw bytes of a Single in machine byte order. For example, 18.0
         ' becomes 00 00 90 41 on a little-endian machine, and ToSingle on the read side reverses
         ' this.
@@ -386,7 +386,7 @@ Public Class COptionsSettings_CITS_Summary
 
     Private Sub Save_RegistrySetting_HeadingFont()
 
-        _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Name", fntHeadingFont.Name.ToString, RegistryValueKind.[String])
+        _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Name", fntHeadingFont.Name, RegistryValueKind.[String])
         _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Size", BitConverter.GetBytes(fntHeadingFont.Size), RegistryValueKind.Binary)
         _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Style", fntHeadingFont.Style, RegistryValueKind.DWord)
 
@@ -394,7 +394,7 @@ Public Class COptionsSettings_CITS_Summary
 
     Private Sub Save_RegistrySetting_ContentFont()
 
-        _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Name", fntContentFont.Name.ToString, RegistryValueKind.[String])
+        _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Name", fntContentFont.Name, RegistryValueKind.[String])
         _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Size", BitConverter.GetBytes(fntContentFont.Size), RegistryValueKind.Binary)
         _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Style", fntContentFont.Style, RegistryValueKind.DWord)
 
@@ -616,7 +616,7 @@ Public Class COptionsSettings_CITS_Summary
         ' An empty name counts as missing. The name written is Font.Name, which is the family
         ' actually in use.
         If strTempFontNameString = "" Then
-            _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Title_Name", fntTitleFont.Name.ToString, RegistryValueKind.[String])
+            _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Title_Name", fntTitleFont.Name, RegistryValueKind.[String])
         End If
         strTempFontNameString = _regOps.ReadRegistrySettingsValue_String("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Title_Name")
 
@@ -659,7 +659,7 @@ Public Class COptionsSettings_CITS_Summary
 
         strTempFontNameString = _regOps.ReadRegistrySettingsValue_String("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Name")
         If strTempFontNameString = "" Then
-            _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Name", fntHeadingFont.Name.ToString, RegistryValueKind.[String])
+            _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Name", fntHeadingFont.Name, RegistryValueKind.[String])
         End If
         strTempFontNameString = _regOps.ReadRegistrySettingsValue_String("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Heading_Name")
 
@@ -694,7 +694,7 @@ Public Class COptionsSettings_CITS_Summary
 
         strTempFontNameString = _regOps.ReadRegistrySettingsValue_String("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Name")
         If strTempFontNameString = "" Then
-            _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Name", fntContentFont.Name.ToString, RegistryValueKind.[String])
+            _regOps.WriteRegistrySettingsValue("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Name", fntContentFont.Name, RegistryValueKind.[String])
         End If
         strTempFontNameString = _regOps.ReadRegistrySettingsValue_String("Software\Polar\CITS GALROREN Pro\Settings\Summary", "Font_Content_Name")
 

@@ -30,7 +30,6 @@ Partial Public Class CMainGALROREN
 
         Dim v_lstof_datalogfields As ArrayList
         Dim i As Integer
-        v_lstof_datalogfields = New ArrayList
         v_lstof_datalogfields = TestListDatalogOptionsSettings.getDataLog_AvailableFields_ArrayList_For_CurrentVersion
 
         ' Column names come straight from the field list. Columns.Add throws
@@ -164,7 +163,6 @@ Partial Public Class CMainGALROREN
 
         Dim v_lstof_datalogfields As ArrayList
         Dim i As Integer
-        v_lstof_datalogfields = New ArrayList
         v_lstof_datalogfields = TestListDatalogOptionsSettings.getDataLog_AvailableFields_ArrayList_For_CurrentVersion
 
         For i = 0 To v_lstof_datalogfields.Count - 1
@@ -294,7 +292,6 @@ Partial Public Class CMainGALROREN
 
         Dim v_lstof_datalogfields As ArrayList
         Dim i As Integer
-        v_lstof_datalogfields = New ArrayList
         v_lstof_datalogfields = TestListDatalogOptionsSettings.getDataLog_AvailableFields_ArrayList_For_CurrentVersion
 
         For i = 0 To v_lstof_datalogfields.Count - 1
@@ -429,7 +426,6 @@ Partial Public Class CMainGALROREN
 
         Dim v_lstof_testlistfields As ArrayList
         Dim i As Integer
-        v_lstof_testlistfields = New ArrayList
         v_lstof_testlistfields = TestListDatalogOptionsSettings.getTestList_AvailableFields_ArrayList_For_CurrentVersion
 
         ' Same rule as the results table: Columns.Add throws on a repeated name, so the table must

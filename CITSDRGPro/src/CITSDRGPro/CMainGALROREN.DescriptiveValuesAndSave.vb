@@ -156,8 +156,7 @@ Partial Public Class CMainGALROREN
         Dim strTestMeth As String
 
         For n As Integer = 0 To _citsData.DataLog_ValuesRowColl.Count - 1
-            ' CType throws InvalidCastException if an item is not a field-values row.
-            myRow = CType(_citsData.DataLog_ValuesRowColl.Item(n), CITS_Proc.CCITS_DataLog_FieldValuesRow)
+            myRow = _citsData.DataLog_ValuesRowColl.Item(n)
 
             With myRow
                 ' Extract the current value for the test method.  this value will be used to determine whether we will be plotting the AVG, LowEnv, 

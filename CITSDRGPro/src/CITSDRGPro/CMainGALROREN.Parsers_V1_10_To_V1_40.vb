@@ -118,7 +118,6 @@ Partial Public Class CMainGALROREN
         Try
             Const METHOD_NAME = "Process_CITS_FieldValues_V1_10"
             Dim n_FieldOrder As Integer
-            n_FieldOrder = _citsData.DataLog_FieldHeaderColl.Count
             n_FieldOrder = 0
             ' Get the current version numbers
             Dim CITS_LogDataVersion As New Version(_citsData.CITS_DataLog_Version)
@@ -201,7 +200,6 @@ Partial Public Class CMainGALROREN
         Try
             Const METHOD_NAME = "Process_CITS_FieldValues_V1_20"
             Dim n_FieldOrder As Integer
-            n_FieldOrder = _citsData.DataLog_FieldHeaderColl.Count
             n_FieldOrder = 0
             ' Get the current version numbers
             Dim CITS_LogDataVersion As New Version(_citsData.CITS_DataLog_Version)
@@ -281,7 +279,6 @@ Partial Public Class CMainGALROREN
         Try
             Const METHOD_NAME = "Process_CITS_FieldValues_V1_40"
             Dim n_FieldOrder As Integer
-            n_FieldOrder = _citsData.DataLog_FieldHeaderColl.Count
             n_FieldOrder = 0
             ' Get the current version numbers
             Dim CITS_LogDataVersion As New Version(_citsData.CITS_DataLog_Version)

@@ -160,7 +160,6 @@ Partial Public Class CMainGALROREN
             ' the statistics pass reads by position. A board with no tests still gets one row,
             ' with empty value cells.
             intResultsDepth = Max(GetResultsArrayDepth(temprow), 1)
-            intindexmin = 2
             'I added another for loop, looping through the results row and adding the first index value (count returned by GetResultsArrayDepth)
             'NOTE: Adding the board_serial vs temprow.IndexNumber to the 0 and 1 columns...
             For intSubCTR = 0 To intResultsDepth - 1

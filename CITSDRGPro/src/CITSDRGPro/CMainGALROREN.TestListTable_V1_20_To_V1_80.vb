@@ -38,7 +38,7 @@ Partial Public Class CMainGALROREN
         Dim x As Integer
         For x = 0 To TestList_FileHeaderArr.Count - 1
             currHeaderField = CType(TestList_FileHeaderArr(x), CCITS_DataFieldHeader)
-            Dim DataCol_Name As String = CStr(currHeaderField.FieldName)
+            Dim DataCol_Name As String = currHeaderField.FieldName
             ' Values are matched to columns only by position, so the header list must hold at
             ' least 28 fields in the order written to dr(0) through dr(27). A shorter list makes
             ' the index assignments throw, and a longer one leaves the extra columns as DBNull.
@@ -138,7 +138,7 @@ Partial Public Class CMainGALROREN
         Dim x As Integer
         For x = 0 To TestList_FileHeaderArr.Count - 1
             currHeaderField = CType(TestList_FileHeaderArr(x), CCITS_DataFieldHeader)
-            Dim DataCol_Name As String = CStr(currHeaderField.FieldName)
+            Dim DataCol_Name As String = currHeaderField.FieldName
             ' The header list must hold at least 31 fields here, in the order dr(0) through dr(30)
             ' are written, or the index assignments throw.
             _citsData.TestList_DataTable.Columns.Add(DataCol_Name.ToString, GetType(System.String))
@@ -232,7 +232,7 @@ Partial Public Class CMainGALROREN
         Dim x As Integer
         For x = 0 To TestList_FileHeaderArr.Count - 1
             currHeaderField = CType(TestList_FileHeaderArr(x), CCITS_DataFieldHeader)
-            Dim DataCol_Name As String = CStr(currHeaderField.FieldName)
+            Dim DataCol_Name As String = currHeaderField.FieldName
             ' The header list must hold at least 32 fields here, in the order dr(0) through dr(31)
             ' are written.
             _citsData.TestList_DataTable.Columns.Add(DataCol_Name.ToString, GetType(System.String))
@@ -327,7 +327,7 @@ Partial Public Class CMainGALROREN
         Dim x As Integer
         For x = 0 To TestList_FileHeaderArr.Count - 1
             currHeaderField = CType(TestList_FileHeaderArr(x), CCITS_DataFieldHeader)
-            Dim DataCol_Name As String = CStr(currHeaderField.FieldName)
+            Dim DataCol_Name As String = currHeaderField.FieldName
             ' The header list must hold at least 33 fields here, in the order dr(0) through dr(32)
             ' are written.
             _citsData.TestList_DataTable.Columns.Add(DataCol_Name.ToString, GetType(System.String))
@@ -425,7 +425,7 @@ Partial Public Class CMainGALROREN
         Dim x As Integer
         For x = 0 To TestList_FileHeaderArr.Count - 1
             currHeaderField = CType(TestList_FileHeaderArr(x), CCITS_DataFieldHeader)
-            Dim DataCol_Name As String = CStr(currHeaderField.FieldName)
+            Dim DataCol_Name As String = currHeaderField.FieldName
             ' The header list must hold at least 33 fields here, in the order dr(0) through dr(32)
             ' are written.
             _citsData.TestList_DataTable.Columns.Add(DataCol_Name.ToString, GetType(System.String))
@@ -522,7 +522,7 @@ Partial Public Class CMainGALROREN
         Dim x As Integer
         For x = 0 To TestList_FileHeaderArr.Count - 1
             currHeaderField = CType(TestList_FileHeaderArr(x), CCITS_DataFieldHeader)
-            Dim DataCol_Name As String = CStr(currHeaderField.FieldName)
+            Dim DataCol_Name As String = currHeaderField.FieldName
             ' The header list must hold at least 35 fields here, in the order dr(0) through dr(34)
             ' are written. With fewer, the assignment to dr(33) or dr(34) throws.
             _citsData.TestList_DataTable.Columns.Add(DataCol_Name.ToString, GetType(System.String))

@@ -1484,7 +1484,6 @@ Public Class CPrinter_ReportEngine
                 arlTestList_SelectedFields = _mainGALRORENRef.TestListDatalogOptionsSettings.getTestList_SelectedFields_ArrayList_For_CurrentVersion()
                 For intFieldLoopIndex = 0 To arlTestList_SelectedFields.Count - 1
                     fldHeader = arlTestList_SelectedFields.Item(intFieldLoopIndex)
-                    strFieldData = ""
                     colDataTable = GetTestList_DataTable_ColumnIndex(fldHeader.FieldName)
                     strFieldData = dtrInstructionsRow.Item(colDataTable).ToString()
 
@@ -1900,7 +1899,6 @@ Public Class CPrinter_ReportEngine
                 arlDataLog_SelectedFields = _mainGALRORENRef.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion()
                 For intFieldLoopIndex = 0 To arlDataLog_SelectedFields.Count - 1
                     fldHeader = arlDataLog_SelectedFields.Item(intFieldLoopIndex)
-                    strFieldData = ""
                     colDataTable = GetDataLog_DataTable_ColumnIndex(fldHeader.FieldName)
                     strFieldData = dtrCurrentRow.Item(colDataTable).ToString()
 

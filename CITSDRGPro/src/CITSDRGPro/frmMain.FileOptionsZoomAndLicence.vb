@@ -52,7 +52,6 @@ Partial Public Class frmMain
     Private Function DisplayImportFileDialog() As DialogResult
 
         _dlgOpenFile.DefaultExt = ".clf"                                    'Set the default filename extension when browsing for the log file
-        _dlgOpenFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
         _dlgOpenFile.InitialDirectory = _mainGALRORENRef.GeneralOptionsSettings.LastUsedDirectory
         _dlgOpenFile.CheckPathExists = True                                 'Dialog box displays a warning if the user specifies a directory that does not exist
         _dlgOpenFile.Filter = "CITS Data Log File (*.clf)|*.clf"            'Sets the current file name filter string, which determines the choices that appear in the "Files of type" box
@@ -190,14 +189,12 @@ Partial Public Class frmMain
         End If
 
         Cursor = Cursors.Default
-        Cursor = Cursors.Default
 
     End Sub
 
     Private Function DisplayOpenFileDialog() As DialogResult
 
         _dlgOpenFile.DefaultExt = ".galroren"                'Set the default filename extension when browsing for the log file
-        _dlgOpenFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
         _dlgOpenFile.InitialDirectory = _mainGALRORENRef.GeneralOptionsSettings.LastUsedDirectory
         _dlgOpenFile.CheckPathExists = True             'Dialog box displays a warning if the user specifies a directory that does not exist
 
@@ -229,7 +226,7 @@ Partial Public Class frmMain
         _dlgSaveFile.CheckPathExists = True
         _dlgSaveFile.Filter = "CITS GALROREN Files (*.galroren)|*.galroren"
         _dlgSaveFile.FileName = GetName(_mainGALRORENRef.CurrentOpen_GALROREN_FileName_FullPath)
-        _dlgSaveFile.InitialDirectory = Windows.Forms.Application.ExecutablePath.ToString ' default to execution path
+        _dlgSaveFile.InitialDirectory = Windows.Forms.Application.ExecutablePath ' default to execution path
         dlgResult = _dlgSaveFile.ShowDialog()
 
         If dlgResult = Windows.Forms.DialogResult.OK Then

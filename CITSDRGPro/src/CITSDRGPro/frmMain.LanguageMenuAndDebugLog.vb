@@ -103,14 +103,14 @@ Partial Public Class frmMain
 	''' </summary>
 	Private Sub Init_CheckAvailableLanguages_And_Populate_Language_Menu()
 
-		Dim strLangFolder_Eng As String = Application.StartupPath.ToString() & "\en\"
-		Dim strLangFolder_Ger As String = Application.StartupPath.ToString() & "\de\"
+		Dim strLangFolder_Eng As String = Application.StartupPath & "\en\"
+		Dim strLangFolder_Ger As String = Application.StartupPath & "\de\"
 		' This "de-CH" folder controls the English/German multi item.
-		Dim strLangFolder_GerSwiss As String = Application.StartupPath.ToString() & "\de-CH\"
-		Dim strLangFolder_Japan As String = Application.StartupPath.ToString() & "\ja\"
+		Dim strLangFolder_GerSwiss As String = Application.StartupPath & "\de-CH\"
+		Dim strLangFolder_Japan As String = Application.StartupPath & "\ja\"
 		' This "zh-sg" folder controls the Chinese Simplified item.
-		Dim strLangFolder_ChineseSing As String = Application.StartupPath.ToString() & "\zh-sg\"
-		Dim strLangFolder_ChineseTwn As String = Application.StartupPath.ToString() & "\zh-tw\"
+		Dim strLangFolder_ChineseSing As String = Application.StartupPath & "\zh-sg\"
+		Dim strLangFolder_ChineseTwn As String = Application.StartupPath & "\zh-tw\"
 
 		If (CheckLanguageAvailable(strLangFolder_Eng)) Then
 			Me.TSMenuItem_Options_Language_English.Visible = True
