@@ -1,7 +1,6 @@
 Imports System.Drawing
 Imports Microsoft.Win32
 Imports CommonCE.MEnums
-Imports CommonCE.Logger
 ''************************************************************************************************
 '''	<summary>
 ''' This class handles the settings values for all of the functional areas of the

@@ -1,6 +1,4 @@
-Imports CITS_Proc.Utils.CRegOps
 Imports Microsoft.Win32
-Imports CITS_Proc.Utils
 
 ''' <summary>
 ''' Holds the general display settings in memory and mirrors them to values under one registry key,

@@ -1,4 +1,3 @@
-Imports CITS_Proc.CRegOps
 
 ''' <summary>
 ''' Holds the print options in memory and mirrors them to values under one registry key. Setting a

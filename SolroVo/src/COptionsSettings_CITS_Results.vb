@@ -1,4 +1,3 @@
-Imports CITS_Proc.CRegOps
 Imports CommonCE.MEnums
 
 ''' <summary>

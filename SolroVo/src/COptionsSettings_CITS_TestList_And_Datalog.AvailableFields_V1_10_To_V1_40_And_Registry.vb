@@ -1,5 +1,4 @@
 Imports Microsoft.Win32
-Imports GALROREN
 
 Imports System.Collections
 Imports CITS_Proc            'needed to access all the CITS structures

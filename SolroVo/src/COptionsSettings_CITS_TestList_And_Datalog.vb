@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports CommonCE.CProcessType
 Imports CommonCE
 
 Partial Public Class COptionsSettings_CITS_TestList_And_Datalog

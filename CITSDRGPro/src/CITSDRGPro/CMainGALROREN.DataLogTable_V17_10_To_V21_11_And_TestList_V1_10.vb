@@ -2,12 +2,8 @@ Option Strict Off
 Imports VB = Microsoft.VisualBasic
 
 
-Imports SolroVo.SolroVoModule
-Imports CITSDRGPro.CMainGALROREN.RightMouseButtonClicked
 
-Imports CommonCE.CommonModule
 
-Imports CITS_Proc.CITS_DataModule
 
 
 Namespace CITSDRGPro

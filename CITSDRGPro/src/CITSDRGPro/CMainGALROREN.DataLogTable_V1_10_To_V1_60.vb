@@ -2,11 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Windows.Forms
-Imports CommonCE.DebugLog
-Imports CommonCE.ScriptsFileControl
-Imports CommonCE.XmlFileControl
 Imports CITS_Proc
-Imports SolroVo.LimitsOptionsSettings
 
 Namespace CITSDRGPro
 Partial Public Class CMainGALROREN

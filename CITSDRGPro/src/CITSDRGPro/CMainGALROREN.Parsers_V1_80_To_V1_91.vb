@@ -4,7 +4,6 @@ Option Strict On
 Imports CITS_Proc
 Imports System
 Imports System.IO
-Imports CITSDRGPro.SolroVo
 '************************************************************************************
 
 Namespace CITSDRGPro

@@ -3,9 +3,7 @@ Option Explicit On
 Option Infer Off
 
 Imports System
-Imports CommonCE.General_Tools
 Imports CommonCE.CStringAndBitmapTools
-Imports CommonCE.CControlsTools
 Imports CITS_Proc
 Imports System.Math
 Imports System.DateTime

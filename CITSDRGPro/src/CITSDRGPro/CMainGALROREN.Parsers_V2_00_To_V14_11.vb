@@ -2,13 +2,10 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports System.ComponentModel
 
-Imports SolroVo.SolroVoProvider
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 
 Imports CommonCE
-Imports CommonCE.Common
-Imports CommonCE.CE
 Imports CITS_Proc
 
 Namespace CITSDRGPro

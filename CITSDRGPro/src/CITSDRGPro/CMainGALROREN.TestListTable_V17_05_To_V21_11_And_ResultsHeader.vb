@@ -10,18 +10,8 @@ Imports System.Drawing
 Imports System.Drawing.Color
 Imports System.Drawing.Bitmap
 Imports Microsoft.VisualBasic
-Imports SolroVo.MSolroVo
-Imports SolroVo.MGlobalSettings
-Imports CommonCE.MGlobalPaths
-Imports CommonCE.MGlobals
-Imports CommonCE.MMathFuncs
 Imports SolroVo
 Imports CITS_Proc
-Imports CITS_Proc.MGlobals_CITSProc
-Imports CITS_Proc.EditDefaultsGlobal
-Imports CITS_Proc.MGlobals_CITSProc.MSOffice
-Imports CITS_Proc.MGlobals_CITSProc.MGlobals_CITS_File
-Imports CITS_Proc.MBitmap_Functions
 Imports System.Runtime.InteropServices
 
 Namespace CITSDRGPro

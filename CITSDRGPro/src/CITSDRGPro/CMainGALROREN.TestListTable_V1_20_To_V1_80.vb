@@ -2,8 +2,6 @@ Option Explicit On
 
 
 
-Imports CITS_Proc.CITSCommon
-Imports CITS_Proc.CITS_SpecFiles
 
 Imports CITS_Proc
 

@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports CITS_Proc.CITS.EnumsAndConstants
-Imports SolroVo.GALRORENPro.EnumsAndConstants
 
 Namespace CITSDRGPro
 Partial Public Class CMainGALROREN

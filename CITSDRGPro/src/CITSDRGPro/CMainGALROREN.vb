@@ -13,7 +13,6 @@ Imports System.Windows.Forms
 Imports CITS_Proc
 Imports System.Collections.ObjectModel
 Imports System.Data
-Imports CITSDRGPro.frmTableSubsetSelection
 
 
 Namespace CITSDRGPro

@@ -2,8 +2,6 @@
 
 Imports System.IO
 
-Imports CITS_Process
-Imports CITSDRGProCommon
 
 #End Region
 

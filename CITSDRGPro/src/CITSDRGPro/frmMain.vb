@@ -1,4 +1,3 @@
-Imports CJSONSolroVo
 Imports System.ComponentModel
 Imports CITS_Proc
 Imports System.Drawing.Printing
