@@ -34,7 +34,7 @@ Public Class EngineJobTests
         End Using
     End Function
 
-    ''' <summary>Job 2: a small log of each version builds the data-log, test-list and results tables.</summary>
+    ''' <summary>A small log of each version builds the data-log, test-list and results tables.</summary>
     <Theory>
     <InlineData("1.10")> <InlineData("1.20")> <InlineData("1.40")> <InlineData("1.50")>
     <InlineData("1.60")> <InlineData("1.61")> <InlineData("1.80")> <InlineData("1.90")>
@@ -57,7 +57,7 @@ Public Class EngineJobTests
     End Sub
 
     ''' <summary>
-    ''' Job 2 error paths: missing file, unknown version, a row whose field count does not fit the
+    ''' Import error paths: missing file, unknown version, a row whose field count does not fit the
     ''' version (frmDataMismatchMessage with the likely version), and a file that is not .clf
     ''' given to the main form's import.
     ''' </summary>
@@ -93,7 +93,7 @@ Public Class EngineJobTests
     End Sub
 
     ''' <summary>
-    ''' Job 2 through the main form: the status bar shows the log version and the title the
+    ''' Import through the main form: the status bar shows the log version and the title the
     ''' proposed report name.
     ''' </summary>
     <Fact>
@@ -110,7 +110,7 @@ Public Class EngineJobTests
     End Sub
 
     ''' <summary>
-    ''' Job 3: defaults chosen as frmCITS_ImportOptions saves them reach a new engine (registry);
+    ''' Defaults chosen as frmCITS_ImportOptions saves them reach a new engine (registry);
     ''' "use defaults" turns the popup off. Mark-as-old rewrites the log so that a later
     ''' read-only-new import finds nothing new; clear-log renames it to .clb.
     ''' </summary>
@@ -176,7 +176,7 @@ Public Class EngineJobTests
         Assert.True(engine.ImportOptionsSettings.Import_CurrentSessionClearLogFile)
     End Sub
 
-    ''' <summary>Jobs 4/5: the saved report holds the raw log lines; opening it gives the same tables.</summary>
+    ''' <summary>The saved report holds the raw log lines; opening it gives the same tables.</summary>
     <Fact>
     Public Sub SaveThenOpen_GivesSameTables()
         Dim engine As CITSDRGPro.CMainGALROREN = NewEngine()
@@ -203,7 +203,7 @@ Public Class EngineJobTests
     End Sub
 
     ''' <summary>
-    ''' Job 22: a .galroren handed to the running program opens (no licence check); a .clf handed
+    ''' A .galroren handed to the running program opens (no licence check); a .clf handed
     ''' over is refused while the licence is refused: frmNotActivated shows and nothing is imported.
     ''' </summary>
     <Fact>
@@ -229,7 +229,7 @@ Public Class EngineJobTests
     End Sub
 
     ''' <summary>
-    ''' Job 6 and job 10: the export writes the column headers, the layer and Z sub-headers, one
+    ''' The export writes the column headers, the layer and Z sub-headers, one
     ''' row per board and the statistics rows; pass-only / fail-only drop the other boards; Cp/Cpk
     ''' rows come and go with their option; with nothing loaded a message is shown instead.
     ''' </summary>

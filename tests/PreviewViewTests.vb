@@ -37,7 +37,7 @@ Public Class PreviewViewTests
         End Using
     End Function
 
-    ''' <summary>Job 7: from the fitted view Zoom in draws the pages larger, Zoom out smaller, and Fit fits again.</summary>
+    ''' <summary>From the fitted view Zoom in draws the pages larger, Zoom out smaller, and Fit fits again.</summary>
     <Fact>
     Public Sub Zoom_FromFittedView_InLargerOutSmaller_FitAgain()
         Using host As New Form With {.ClientSize = New Drawing.Size(900, 650)}
@@ -55,7 +55,7 @@ Public Class PreviewViewTests
     End Sub
 
     ''' <summary>
-    ''' Job 9: Page > OK with nothing touched keeps the stored margins (twice over), a margin typed
+    ''' Page > OK with nothing touched keeps the stored margins (twice over), a margin typed
     ''' in the dialog is stored as that length, and Printer > OK keeps them; the preview's pages
     ''' take the stored margins each time.
     ''' </summary>

@@ -8,7 +8,7 @@ Imports Xunit
 ''' </summary>
 Public Class ReportJobTests
 
-    ''' <summary>Job 7: after an import the preview has summary, test list, results and data log pages, one combo entry each.</summary>
+    ''' <summary>After an import the preview has summary, test list, results and data log pages, one combo entry each.</summary>
     <Fact>
     Public Sub Preview_AfterImport_AllSectionsPagedAndComboFilled()
         Dim engine = Imported()
@@ -48,7 +48,7 @@ Public Class ReportJobTests
         Assert.InRange(Preview(pr).Length, 2, 29)
     End Sub
 
-    ''' <summary>Job 11: fields chosen in the two selectors are handed back, saved for the log version, and print.</summary>
+    ''' <summary>Fields chosen in the two selectors are handed back, saved for the log version, and print.</summary>
     <Fact>
     Public Sub FieldSelection_Accept_SavedPerVersionAndPrinted()
         Dim engine = Imported()
@@ -77,7 +77,7 @@ Public Class ReportJobTests
         Assert.Equal(1, reopened.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion.Count)
     End Sub
 
-    ''' <summary>Job 14: the sections ticked in frmShowPrintDataOptions are the ones printed, and are saved.</summary>
+    ''' <summary>The sections ticked in frmShowPrintDataOptions are the ones printed, and are saved.</summary>
     <Fact>
     Public Sub ShowPrintOptions_OK_ChosenSectionsPrintAndSaved()
         Dim engine = Imported()
@@ -98,7 +98,7 @@ Public Class ReportJobTests
         engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
     End Sub
 
-    ''' <summary>Job 13: stamp options are saved, the XML preview shows them, and the stamp is drawn in the page header.</summary>
+    ''' <summary>Stamp options are saved, the XML preview shows them, and the stamp is drawn in the page header.</summary>
     <Fact>
     Public Sub DataStamp_Options_SavedPreviewedAndDrawn()
         Dim engine = Imported()
@@ -127,7 +127,7 @@ Public Class ReportJobTests
         saved.SaveAllSettingsToRegistry()
     End Sub
 
-    ''' <summary>Job 15: a larger data-log font and more decimals redraw the results page; both saved.</summary>
+    ''' <summary>A larger data-log font and more decimals redraw the results page; both saved.</summary>
     <Fact>
     Public Sub FontSizeAndPrecision_RedrawAndSaved()
         Dim engine = Imported()
@@ -158,7 +158,7 @@ Public Class ReportJobTests
         engine.GeneralOptionsSettings.SaveAllGeneralSettingsToRegistry()
     End Sub
 
-    ''' <summary>Job 9: print settings saved to the registry are applied to the next preview document; a cancelled page setup keeps them.</summary>
+    ''' <summary>Print settings saved to the registry are applied to the next preview document; a cancelled page setup keeps them.</summary>
     <Fact>
     Public Sub PageSetup_SavedSettingsAppliedToPreviewDocument()
         Dim engine = Imported()
@@ -178,7 +178,7 @@ Public Class ReportJobTests
         reopened.PrintOptionsSettings.SaveAllPrintSettingsToRegistry()
     End Sub
 
-    ''' <summary>Job 8: Print_Start sends the four pages to the default printer (the CUPS PDF queue).</summary>
+    ''' <summary>Print_Start sends the four pages to the default printer (the CUPS PDF queue).</summary>
     <Fact>
     Public Sub Print_Start_JobReachesCups()
         Dim engine = Imported()

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Results options (job 10) and summary front page options (job 12): set through their dialogs as
+''' Results options and summary front page options: set through their dialogs as
 ''' frmMain opens them, then read back from the registry and seen in the rendered report.
 ''' </summary>
 Public Class SummaryAndFilterTests
@@ -40,7 +40,7 @@ Public Class SummaryAndFilterTests
     End Sub
 
     ''' <summary>
-    ''' Job 10: pass-only and Cp/Cpk off, chosen in the dialog, are saved, drop the failed board and
+    ''' Pass-only and Cp/Cpk off, chosen in the dialog, are saved, drop the failed board and
     ''' the Cp/Cpk rows from the printed results, change the summary counts and show in the status bar.
     ''' </summary>
     <Fact>
@@ -124,7 +124,7 @@ Public Class SummaryAndFilterTests
     End Sub
 
     ''' <summary>
-    ''' Job 12: title, company, address, logo, title font, test times and untested boards set in the
+    ''' Title, company, address, logo, title font, test times and untested boards set in the
     ''' dialog are drawn on the summary page and saved.
     ''' </summary>
     <Fact>

@@ -11,7 +11,7 @@ Public Class UiJobTests
 
     Private Const cKey As String = "Software\Polar\CITS GALROREN Pro"
 
-    ''' <summary>Job 17: logging switched on from the menu writes the log into the folder Show opens.</summary>
+    ''' <summary>Logging switched on from the menu writes the log into the folder Show opens.</summary>
     <Fact>
     Public Sub DebugLogging_ToggledOn_LogLandsInTheFolderShown()
         Using closer As New DialogCloser()
@@ -37,7 +37,7 @@ Public Class UiJobTests
         End Using
     End Sub
 
-    ''' <summary>Job 16: each language item stores its own culture, moves the tick to itself alone and asks for a restart.</summary>
+    ''' <summary>Each language item stores its own culture, moves the tick to itself alone and asks for a restart.</summary>
     <Fact>
     Public Sub Language_EachItemStoresItsCulture_TickMoves_RestartMessage()
         Dim items As New Dictionary(Of String, String) From {
@@ -57,7 +57,7 @@ Public Class UiJobTests
         End Using
     End Sub
 
-    ''' <summary>Jobs 18 and 19: the Window menu shows each table; the Debug menu shows the dumps and deletes the settings.</summary>
+    ''' <summary>The Window menu shows each table; the Debug menu shows the dumps and deletes the settings.</summary>
     <Fact>
     Public Sub WindowAndDebugMenus_ShowTablesAndDumps_DeleteRemovesSettings()
         Dim frm As CITSDRGPro.frmMain
@@ -104,7 +104,7 @@ Public Class UiJobTests
         End Using
     End Sub
 
-    ''' <summary>Job 20: About, licence agreement and help contents open.</summary>
+    ''' <summary>About, licence agreement and help contents open.</summary>
     <Fact>
     Public Sub Help_AboutLicenceAgreementAndContents_Open()
         Using closer As New DialogCloser()
@@ -119,7 +119,7 @@ Public Class UiJobTests
     End Sub
 
     ''' <summary>
-    ''' Job 21 behind the refused licence: File > Exit closes the main form with no save prompt, and
+    ''' Behind the refused licence: File > Exit closes the main form with no save prompt, and
     ''' the settings the engine saves at exit are read back by a new engine.
     ''' </summary>
     <Fact>
