@@ -196,6 +196,74 @@ Public Class ReportJobTests
         Assert.True(CompletedJobs() > intBefore)
     End Sub
 
+    ''' <summary>
+    ''' A results table two column sets wide and two pages long, one test on layer L12: the page that
+    ''' carries on a set's board rows keeps that set's column widths.
+    ''' </summary>
+    <Fact>
+    Public Sub Preview_ResultsRowsSpillOver_ColumnSetKeepsItsWidths()
+        Dim strSample As String = CopyOfData("sample_v21_11.clf")
+        Dim lines = IO.File.ReadAllLines(strSample)
+        Dim f = lines(2).Split("|"c)
+        Dim log As New List(Of String) From {lines(0), lines(1)}
+        For intBoard = 1 To 60
+            For intTest = 1 To 25
+                f(0) = intBoard.ToString() : f(2) = "Trace " & intTest : f(4) = If(intTest = 7, "L12", "L1") : f(24) = "SN" & intBoard
+                ' Averages differ by board, so no statistics cell is wider than the values.
+                f(17) = (50 + intBoard / 100).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+                log.Add(String.Join("|", f))
+            Next
+        Next
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(strSample), "wide.clf")
+        IO.File.WriteAllLines(strFile, log)
+        Dim engine As New CITSDRGPro.CMainGALROREN()
+        engine.ImportOptionsSettings.Load_DefaultsIntoCurrentSessionVariables()
+        engine.ResultsOptionsSettings.Results_ShowMinMax = False
+        Using closer As New DialogCloser()
+            engine.Import_CITS_LogFile(strFile)
+        End Using
+        engine.GeneralOptionsSettings.Show_Summary = False
+        engine.GeneralOptionsSettings.Show_Tests = False
+        engine.GeneralOptionsSettings.Show_Results = True
+        engine.GeneralOptionsSettings.Show_Datalog = False
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        Dim pages As New List(Of KeyValuePair(Of String, String))  ' per page: its tests, its column separators
+        AddHandler pr.GetPrintDocument.PrintPage,
+            Sub(s, e) pages.Add(New KeyValuePair(Of String, String)(
+                String.Join(",", CType(EngineField(pr, "_ResultsColumnHeader_Name_And_Sizes_Array"), Array).Cast(Of Object)().Select(Function(h) h.GetType().GetField("FullText").GetValue(h))),
+                String.Join(",", CType(EngineField(pr, "_ResultsColHeaderSeparatorPos"), Single()))))
+
+        Preview(pr)
+        ' A page with the same tests as the page before carries on its board rows; a later set has one too.
+        Dim carriedOn = Enumerable.Range(1, pages.Count - 1).Where(Function(i) pages(i).Key = pages(i - 1).Key).ToList()
+        Assert.Contains(carriedOn, Function(i) Not pages(i).Key.Contains("Test 1,"))
+        For Each i In carriedOn
+            Assert.Equal(pages(i - 1).Value, pages(i).Value)
+        Next
+    End Sub
+
+    ''' <summary>An untested trace has no average: at two decimals the data log columns still stand side by side.</summary>
+    <Fact>
+    Public Sub Preview_DataLogEmptyNumberAtPrecision_ColumnsSideBySide()
+        Dim engine = Imported("rpt_untested.clf")
+        For Each strField In {"Description", "Average", "Result"}
+            engine.TestListDatalogOptionsSettings.getDataLog_SelectedFields_ArrayList_For_CurrentVersion().Add(engine.CITS_Data.GetFieldObj_ByName(strField))
+        Next
+        engine.GeneralOptionsSettings.NumberPrecision = 2
+        Dim pr As New CITSDRGPro.CPrinter_ReportEngine(engine)
+        pr.Update_NumberPrecision()
+
+        Preview(pr)
+        Dim seps = CType(EngineField(pr, "_DataLogColHeaderSeparatorPos"), Single())
+        For i = 1 To seps.Length - 1
+            Assert.True(seps(i) > seps(i - 1))
+        Next
+    End Sub
+
+    Private Shared Function EngineField(ByVal pr As CITSDRGPro.CPrinter_ReportEngine, ByVal pstrName As String) As Object
+        Return GetType(CITSDRGPro.CPrinter_ReportEngine).GetField(pstrName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(pr)
+    End Function
+
     Private Shared Function CompletedJobs() As Integer
         Dim psi As New Diagnostics.ProcessStartInfo("lpstat", "-W completed -o") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using p = Diagnostics.Process.Start(psi)

@@ -2679,10 +2679,11 @@ Public Class CPrinter_ReportEngine
 
             intSecondDataRowColumnIndex = intDataTableStartColumnIndex
             ' Picks the DataTable column measured for slot 2. While rows are still pending it is
-            ' column 2. Once a column set has finished and LTC is above zero, it is LTC + 1, the
-            ' first column of the new set.
+            ' the start column of the set that the header was built from (column 2 on the first
+            ' set). Once a column set has finished and LTC is above zero, it is LTC + 1, the first
+            ' column of the new set.
             If _blnResults_AllRowsPrinted_For_Current_Columns = False Then    'This blnAllfieldsChecked = true after every page print on Results
-                intSecondDataRowColumnIndex = intDataTableStartColumnIndex    ' varibale Form level
+                intSecondDataRowColumnIndex = _intResults_PreviousPageDataTableStartColumn
             ElseIf _blnResults_AllRowsPrinted_For_Current_Columns = True AndAlso _intResults_LastTestColumnIndexPrinted > 0 Then
                 intSecondDataRowColumnIndex = _intResults_LastTestColumnIndexPrinted + 1
             End If
@@ -3135,8 +3136,9 @@ Public Class CPrinter_ReportEngine
     End Function
     ''' <summary>
     ''' Finds the widest printed value of one field across the value rows; it sizes both the test
-    ''' list and data log columns. Numeric fields are formatted at the current precision first, so
-    ''' the width matches the printed text. Unknown field IDs and an empty collection give 0,
+    ''' list and data log columns. Numbers in numeric fields are formatted at the current precision
+    ''' first, so the width matches the printed text; an empty or other value is measured as it
+    ''' stands. Unknown field IDs and an empty collection give 0,
     ''' leaving the header width to decide.
     ''' </summary>
     Private Function GetMaxDataStringWidth(ByRef pev As System.Drawing.Printing.PrintPageEventArgs, ByVal Field As CCITS_DataFieldHeader) As Single
@@ -3165,7 +3167,7 @@ Public Class CPrinter_ReportEngine
                 Case MEnums.eCOLUMN_LABEL.Z_Nominal
                     'Format size up to # of numbers specified in property field
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Nominal_Ohms
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3178,7 +3180,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Tol_plus
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Tol_Plus
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3186,7 +3188,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Tol_minus
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Tol_Minus
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3194,7 +3196,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Vp
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Vp
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3252,7 +3254,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Average
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Average
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3260,7 +3262,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.SD
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).SD
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3268,7 +3270,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Max_Ohms
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Max_Ohms
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3276,7 +3278,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Min_Ohms
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Min_Ohms
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3284,7 +3286,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Odd_Mode
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Odd_Mode
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3292,7 +3294,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Even_Mode
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Even_Mode
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3395,7 +3397,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Spread_Z
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Spread_Z
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3408,7 +3410,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Unbalance_Limit
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Unbalance_Limit
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3416,7 +3418,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Unbalance
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Unbalance
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3429,7 +3431,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Loss_Comp_Start
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Loss_Comp_Start
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3437,7 +3439,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.XTalk
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).XTalk
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3455,7 +3457,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Crosstalk_Limit
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Crosstalk_Limit
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
@@ -3468,7 +3470,7 @@ Public Class CPrinter_ReportEngine
                     End If
                 Case MEnums.eCOLUMN_LABEL.Coupon_Length
                     strDataValue = _mainGALRORENRef.CITS_Data.DataLog_ValuesRowColl.Item(intRowIndex).Coupon_Length
-                    If _intNumberPrecision > 0 Then
+                    If _intNumberPrecision > 0 AndAlso IsNumeric(strDataValue) Then
                         strDataValue = Format(CSng(strDataValue), _strNumberFormat)
                     End If
                     If pev.Graphics.MeasureString(strDataValue, _fntDataLogFont).Width >= sngMaxDataStringWidth Then
